@@ -1,0 +1,37 @@
+Imports System.Data.OleDb
+Public Class frmLogon
+
+    Public Sub New()
+        MyBase.New()
+
+        'This call is required by the Windows Form Designer.
+        InitializeComponent()
+
+        'Add any initialization after the InitializeComponent() call
+
+    End Sub
+
+    Private Sub cmdLogon_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdLogon.Click
+        Dim adp As New OleDbDataAdapter("SELECT UserName, Passwrd FROM Control", Main.CN.ConnectionString)
+        Dim ds As New DataSet("Control")
+        Try
+            adp.Fill(ds, "Control")
+            Dim dr As DataRow = ds.Tables(0).Rows(0)
+            If (txtPassword.Text = dr.Item(1)) Then
+                Me.Close()
+            Else
+                MsgBox("Invalid UserName or Password.")
+            End If
+
+            ds.Dispose()
+            adp.Dispose()
+
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExit.Click
+        Application.Exit()
+    End Sub
+End Class
