@@ -66,6 +66,7 @@ Public Module Main
             dbSource = "Data Source=""" & aPath & "\Investor.mdb" & """"
             CN = New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Password="""";User ID=Admin;" & dbSource & ";Mode=Share Deny None")
             CN.Open()
+            Frm.ShowDialog()
         Catch MBCEX As Exception
             MsgBox(MBCEX.Message)
             Application.Exit()

@@ -17,7 +17,9 @@ Public Class frmLogon
         Try
             adp.Fill(ds, "Control")
             Dim dr As DataRow = ds.Tables(0).Rows(0)
-            If (txtPassword.Text = dr.Item(1)) Then
+            ' The password box turns what is typed into lower case, so the stored password is compared
+            ' in lower case too.
+            If (txtPassword.Text = LCase(dr.Item(1))) Then
                 Me.Close()
             Else
                 MsgBox("Invalid UserName or Password.")
