@@ -68,7 +68,6 @@ Namespace Global.System.Data.OleDb
 
     Public Class OleDbParameter
         Public ParameterName As String
-        Public OleDbType As OleDbType
         Public Value As Object
     End Class
 
@@ -81,10 +80,9 @@ Namespace Global.System.Data.OleDb
             Return p
         End Function
 
+        ''' <summary>SQLite takes the type from the value.</summary>
         Public Overloads Function Add(ByVal name As String, ByVal type As OleDbType) As OleDbParameter
-            Dim p As New OleDbParameter With {.ParameterName = name, .OleDbType = type}
-            Add(p)
-            Return p
+            Return AddWithValue(name, Nothing)
         End Function
     End Class
 
@@ -124,7 +122,6 @@ Namespace Global.System.Data.OleDb
             Sqlite.Parameters.Clear()
             For Each p As OleDbParameter In Parameters
                 Dim sp As New SqliteParameter()
-                If p.OleDbType = OleDbType.Date Then sp.DbType = DbType.DateTime
                 sp.Value = p.Value
                 Sqlite.Parameters.Add(sp)
             Next

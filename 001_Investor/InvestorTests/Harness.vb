@@ -40,10 +40,14 @@ Public Module Harness
 
     ''' <summary>
     ''' Starts the program on a fresh database as a user would: TRY on the trial dialog, the seeded
-    ''' password at the logon, then the main window with its navigator.
+    ''' password at the logon, then the main window with its navigator. The statements fill the
+    ''' database first.
     ''' </summary>
-    Public Function StartProgram() As frmMain
+    Public Function StartProgram(ByVal ParamArray statements() As String) As frmMain
         NewDatabase()
+        For Each text As String In statements
+            Sql(text)
+        Next
         Try
             DeleteSetting("DORLELIA", "Investor", "TrialDate2")
         Catch
@@ -62,6 +66,13 @@ Public Module Harness
     ''' <summary>Answers the next modal dialog of type T with the given action.</summary>
     Public Sub Answer(Of T As Form)(ByVal act As Action(Of T))
         answers.Add(Tuple.Create(Of Func(Of Form, Boolean), Action(Of Form))(Function(f) TypeOf f Is T, Sub(f) act(DirectCast(f, T))))
+        StartTicker()
+    End Sub
+
+    ''' <summary>Answers the next print dialog with OK.</summary>
+    Public Sub AnswerPrintDialog()
+        answers.Add(Tuple.Create(Of Func(Of Form, Boolean), Action(Of Form))(Function(f) f.GetType.Name = "DialogForm",
+                                                                           Sub(f) f.DialogResult = DialogResult.OK))
         StartTicker()
     End Sub
 
@@ -107,6 +118,20 @@ Public Module Harness
             Messages.Add("unexpected " & answers.Count & " " & top.GetType.Name & ": " & MessageText(top))
             top.DialogResult = DialogResult.Cancel
         End If
+    End Sub
+
+    ''' <summary>Types into the form's boxes as a user would: each text box validates as the focus leaves it.</summary>
+    Public Sub Type(ByVal frm As ContainerControl, ByVal ParamArray pairs() As Object)
+        For i As Integer = 0 To pairs.Length - 1 Step 2
+            CType(pairs(i), Control).Text = CStr(pairs(i + 1))
+        Next
+        frm.ValidateChildren()
+    End Sub
+
+    ''' <summary>Picks an item of a drop-down list as a user would, so that its SelectionChangeCommitted is raised.</summary>
+    Public Sub Choose(ByVal cbo As ComboBox, ByVal text As String)
+        cbo.SelectedIndex = cbo.FindStringExact(text)
+        GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(cbo, {EventArgs.Empty})
     End Sub
 
     ''' <summary>The newest open form of type T.</summary>

@@ -1,4 +1,5 @@
 using System.Collections.Generic;
+using System.Linq;
 using System.Drawing.Printing;
 using ReflectionIT.Common.Reporting;
 using Xunit;
@@ -24,5 +25,45 @@ public class ReportTests
 		report.Items.Add(new ReportText("first", 0));
 		report.Items.Add(new ReportHorizontalLine(0, report.Width));
 		Assert.Equal(new[] { 1 }, PrintPages(report));
+	}
+
+	[Fact]
+	public void PageBreakStartsANewPageWithItsOwnHeader()
+	{
+		var report = new Report { Title = "T" };
+		report.Items.Add(new ReportText("one", 0));
+		report.Items.Add(new ReportPageBreak());
+		report.Items.Add(new ReportText("two", 0));
+		Assert.Equal(new[] { 1, 2 }, PrintPages(report));
+	}
+
+	[Fact]
+	public void LongReportRunsOnToMorePagesAndPrintsAgainFromTheStart()
+	{
+		var report = new Report { Title = "T" };
+		for (int i = 0; i < 150; i++)
+			report.Items.Add(new ReportText("line " + i, 0));
+		var pages = PrintPages(report).ToArray();
+		Assert.True(pages.Length > 1);
+		Assert.Equal(pages, PrintPages(report));
+	}
+
+	[Fact]
+	public void GroupPutsItsItemsSideBySide()
+	{
+		var group = new ReportGroup();
+		group.Items.Add(new ReportText("left", 0));
+		group.Items.Add(new ReportText("right", 200));
+		using (var bitmap = new System.Drawing.Bitmap(850, 1100))
+		using (var g = System.Drawing.Graphics.FromImage(bitmap))
+		using (var font = new System.Drawing.Font("Courier New", 10))
+		{
+			var bounds = new System.Drawing.Rectangle(0, 0, 850, 1100);
+			var ev = new PrintPageEventArgs(g, bounds, bounds, new PageSettings());
+			Assert.Equal(font.GetHeight(g), ((IReportItem)group).Print(ev, 0, 0, font), 3);
+			group.FixedTop = false;
+			// Stacked, the group still answers the tallest item's height.
+			Assert.Equal(font.GetHeight(g), ((IReportItem)group).Print(ev, 0, 0, font), 3);
+		}
 	}
 }

@@ -1,0 +1,85 @@
+''' <summary>Check processing: start, pre-check register, print, post, and the check file's maintenance.</summary>
+Public Class CheckTests
+
+    Private Shared ReadOnly Data() As String = {
+        "INSERT INTO Partnerships (ID, Name) VALUES ('OAK', 'Oak Street'), ('ELM', 'Elm Street')",
+        "INSERT INTO Investors (PartnershipID, TIN, Sequence, FirstName, LastName, DisplayName, Payee, Address1, City, State, Zip, MailToFlag, PartnerPercent, RegularDist, Withholding, Status, DistYTD, WithYTD) VALUES " &
+        "('OAK', '111', 1, 'Ann', 'Able', 'Able, Ann <111>-1 [OAK]', 'Ann Able', '1 Main St', 'Town', 'TX', '75001', 0, 10, 100, 10, 1, 0, 0), " &
+        "('OAK', '222', 1, 'Bob', 'Baker', 'Baker, Bob <222>-1 [OAK]', 'Bob Baker', '2 Main St', 'Town', 'TX', '75001', 0, 15, 150, 0, 1, 0, 0), " &
+        "('OAK', '333', 1, 'Cal', 'Cole', 'Cole, Cal <333>-1 [OAK]', 'Cal Cole', '3 Main St', 'Town', 'TX', '75001', 0, 0, 50, 0, 0, 0, 0), " &
+        "('ELM', '444', 1, 'Dee', 'Dunn', 'Dunn, Dee <444>-1 [ELM]', 'Dee Dunn', '4 Main St', 'Town', 'TX', '75001', 0, 5, 75, 0, 1, 0, 0)",
+        "UPDATE Investors SET Address2 = '', Address3 = '', Address4 = '', Address5 = '', mFirstName = '', mLastName = '', mAddress1 = '', mAddress2 = '', mAddress3 = '', mAddress4 = '', mAddress5 = '', mCity = '', mState = '', mZip = ''"}
+
+    ''' <summary>Start Check Process for Oak Street on the given date.</summary>
+    Private Shared Sub StartChecks(ByVal mainForm As frmMain, ByVal day As Date)
+        mainForm.checkStart.PerformClick()
+        Dim frm As frmCheckStart = Opened(Of frmCheckStart)()
+        frm.lstPartnerships.SelectedIndex = frm.lstPartnerships.FindStringExact("Oak Street")
+        frm.dtCheck.Value = day
+        Type(frm, frm.txtPeriod, "JANUARY 2027")
+        AnswerMessage()
+        frm.cmdStart.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub StartMakesAPreCheckForEachActiveInvestorThatIsPaid()
+        Dim mainForm As frmMain = StartProgram(Data)
+        StartChecks(mainForm, #1/15/2027#)
+        Assert.Equal({"2 checks were made."}, Messages)
+        Assert.Equal("1:Ann Able:100:10:JANUARY 2027,2:Bob Baker:150:0:JANUARY 2027", Sql("SELECT group_concat(CheckNumber || ':' || Name || ':' || Amount || ':' || Withholding || ':' || Period) FROM PreChecks"))
+        Assert.Equal(2, Sql("SELECT LastCheckNumber FROM Control"))
+        mainForm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub StartWithNoInvestorToPayWritesNothing()
+        Dim mainForm As frmMain = StartProgram(Data(0))
+        StartChecks(mainForm, #1/15/2027#)
+        Assert.Equal({"There are no investors to be paid."}, Messages)
+        Assert.Equal(0L, Sql("SELECT count(*) FROM PreChecks"))
+        mainForm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub PostChecksPostsThoseInTheRangeAndAddsThemToTheYearToDate()
+        Dim mainForm As frmMain = StartProgram(Data)
+        StartChecks(mainForm, #1/15/2027#)
+        Sql("UPDATE PreChecks SET CheckDate = ? WHERE CheckNumber = 2", #2/20/2027#)
+        mainForm.checkPost.PerformClick()
+        Dim post As frmPostChecks = Opened(Of frmPostChecks)()
+        post.dtFrom.Value = #1/1/2027#
+        post.dtTo.Value = #1/31/2027#
+        post.cmdPost.PerformClick()
+        Assert.Equal("1", Sql("SELECT group_concat(CheckNumber) FROM Checks"))
+        Assert.Equal("2", Sql("SELECT group_concat(CheckNumber) FROM PreChecks"))
+        Assert.Equal(100D, Sql("SELECT DistYTD FROM Investors WHERE TIN = '111'"))
+        Assert.Equal(10D, Sql("SELECT WithYTD FROM Investors WHERE TIN = '111'"))
+        Assert.Equal(0D, Sql("SELECT DistYTD FROM Investors WHERE TIN = '222'"))
+        Assert.StartsWith("CHK#          1", CStr(post.lstPosted.Items(0)))
+        mainForm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub PreCheckRegisterAndPrintChecksPrintThePendingChecks()
+        Dim mainForm As frmMain = StartProgram(Data)
+        StartChecks(mainForm, #1/15/2027#)
+        mainForm.rptPreCheck.PerformClick()
+        Dim reg As frmPreCheckRegister = Opened(Of frmPreCheckRegister)()
+        Dim pages As Integer = 0
+        Answer(Of PrintPreviewDialog)(Sub(f)
+                                          pages = f.PrintPreviewControl.Document.PrinterSettings.MaximumPage
+                                          f.Close()
+                                      End Sub)
+        reg.cmdDisplay.PerformClick()
+
+        Dim prn As New frmPrintChecks()
+        prn.Show()
+        Assert.Equal("1", prn.txtCheck.Text)
+        AnswerMessage(DialogResult.Yes)
+        AnswerPrintDialog()
+        prn.cmdPrint.PerformClick()
+        Assert.Equal(2, prn.ProgressBar1.Value)
+        Assert.Empty(Messages.Where(Function(m) m.StartsWith("unexpected")))
+        mainForm.Close()
+    End Sub
+End Class
