@@ -66,8 +66,8 @@ Namespace Global.System.Data.OleDb
         End Sub
     End Class
 
+    ''' <summary>A value for a ? placeholder; placeholders bind by position, so names are not kept.</summary>
     Public Class OleDbParameter
-        Public ParameterName As String
         Public Value As Object
     End Class
 
@@ -75,7 +75,7 @@ Namespace Global.System.Data.OleDb
         Inherits Collections.Generic.List(Of OleDbParameter)
 
         Public Function AddWithValue(ByVal name As String, ByVal value As Object) As OleDbParameter
-            Dim p As New OleDbParameter With {.ParameterName = name, .Value = value}
+            Dim p As New OleDbParameter With {.Value = value}
             Add(p)
             Return p
         End Function

@@ -105,7 +105,6 @@ Public Module Harness
     ''' </summary>
     Private Sub Tick(ByVal sender As Object, ByVal e As EventArgs)
         Dim top As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal AndAlso f.Visible AndAlso Not handled.Contains(f))
-        If Environment.GetEnvironmentVariable("HARNESS_DEBUG") <> "" Then Console.WriteLine("tick " & If(top Is Nothing, "-", top.GetType.Name) & " " & answers.Count)
         If top Is Nothing Then Exit Sub
         handled.Add(top)
         If answers.Count > 0 AndAlso answers(0).Item1(top) Then
@@ -115,7 +114,7 @@ Public Module Harness
             answers.RemoveAt(0)
             top.BeginInvoke(act, top)
         Else
-            Messages.Add("unexpected " & answers.Count & " " & top.GetType.Name & ": " & MessageText(top))
+            Messages.Add("unexpected " & top.GetType.Name & ": " & MessageText(top))
             top.DialogResult = DialogResult.Cancel
         End If
     End Sub

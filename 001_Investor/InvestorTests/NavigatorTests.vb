@@ -61,6 +61,12 @@ Public Class NavigatorTests
         nav.cmdTransferi.PerformClick()
         Pump()
         Dim tran As frmTransfer = Opened(Of frmTransfer)()
+        Answer(Of frmInvestor)(Sub(f)
+                                   Type(f, f.editFirstName, "Cy", f.editLastName, "Carter", f.editTIN, "333", f.editSequence, "1")
+                                   f.cmdSave.PerformClick()
+                               End Sub)
+        tran.cmdADD.PerformClick()
+        Assert.Equal(3, tran.lstNew_1.FindString("Carter, Cy 333-1"))
         tran.lstNew_1.SelectedIndex = tran.lstNew_1.FindString("Baker")
         Assert.Equal("10.00000", tran.txtPct_1.Text)
         For Each bad As String In {"150", "abc"}

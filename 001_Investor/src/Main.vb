@@ -946,6 +946,26 @@ Public Module Main
         Return (IIf(lProdErr = 0 And lNum > 0, False, True))
     End Function
 
+    ''' <summary>
+    ''' Lists the partnerships by name in a drop-down list, "<ALL>" with ID 0 first where all is True.
+    ''' The members are set before the data, so the selection change that DataSource raises has an ID.
+    ''' </summary>
+    Sub ListPartnerships(ByVal cbo As ComboBox, ByVal all As Boolean)
+        Dim daP As New OleDb.OleDbDataAdapter("SELECT ID, Name FROM Partnerships ORDER BY Name", CN.ConnectionString)
+        Dim dsP As New DataSet("Partnerships")
+        daP.FillSchema(dsP, SchemaType.Source, "Partnerships")
+        If all Then
+            Dim drP As DataRow = dsP.Tables("Partnerships").NewRow
+            drP("ID") = 0
+            drP("Name") = "<ALL>"
+            dsP.Tables("Partnerships").Rows.Add(drP)
+        End If
+        daP.Fill(dsP, "Partnerships")
+        cbo.DisplayMember = "Name"
+        cbo.ValueMember = "ID"
+        cbo.DataSource = dsP.Tables("Partnerships")
+    End Sub
+
     Function GetDisplayName(ByVal id As String, ByVal tin As String, ByVal instance As Integer, ByVal firstname As String, ByVal lastname As String) As String
         ' Gives "Last, First <TIN>-Sequence [PartnershipID]". The name parts are trimmed and the
         ' TIN and ID are left as given.

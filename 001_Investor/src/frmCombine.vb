@@ -18,13 +18,7 @@ Public Class frmCombine
     End Sub
 
     Private Sub frmCombine_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim daP As New OleDbDataAdapter("SELECT ID, Name FROM Partnerships ORDER BY Name", CN.ConnectionString)
-        Dim dsP As New DataSet("Partnerships")
-        daP.Fill(dsP, "Partnerships")
-        ' The members are set first, so the selection change that DataSource raises has an ID.
-        lstPartnerships.DisplayMember = "Name"
-        lstPartnerships.ValueMember = "ID"
-        lstPartnerships.DataSource = dsP.Tables("Partnerships")
+        ListPartnerships(lstPartnerships, False)
 
         ProgramHelp.SetShowHelp(Me, True)
         ProgramHelp.SetHelpKeyword(Me, "CombineInvestors.htm")

@@ -20,13 +20,7 @@ Public Class frmDistYTD
     Private Sub frmDistYTD_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Top = 0
         Me.Left = 0
-        Dim daP As New OleDbDataAdapter("SELECT ID, Name FROM Partnerships ORDER BY Name", CN.ConnectionString)
-        Dim dsP As New DataSet("Partnerships")
-        daP.Fill(dsP, "Partnerships")
-        ' The members are set first, so the selection change that DataSource raises has an ID.
-        lstPartnerships.DisplayMember = "Name"
-        lstPartnerships.ValueMember = "ID"
-        lstPartnerships.DataSource = dsP.Tables("Partnerships")
+        ListPartnerships(lstPartnerships, False)
 
         ProgramHelp.SetShowHelp(Me, True)
         ProgramHelp.SetHelpKeyword(Me, "UpdateYTD.htm")

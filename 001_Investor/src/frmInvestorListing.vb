@@ -16,21 +16,7 @@ Public Class frmInvestorListing
     End Sub
 
     Private Sub frmInvestorListing_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim daP As New OleDbDataAdapter("SELECT ID, Name FROM Partnerships ORDER BY Name", CN.ConnectionString)
-        Dim dsP As New DataSet("Partnerships")
-
-        ' The "<ALL>" row with ID 0 is added before Fill so it is listed first.
-        daP.FillSchema(dsP, SchemaType.Source, "Partnerships")
-        Dim drP As DataRow = dsP.Tables("Partnerships").NewRow
-        drP("ID") = 0
-        drP("Name") = "<ALL>"
-        dsP.Tables("Partnerships").Rows.Add(drP)
-        daP.Fill(dsP, "Partnerships")
-
-        lstPartnerships.DataSource = dsP.Tables("Partnerships")
-        lstPartnerships.DisplayMember = "Name"
-        lstPartnerships.ValueMember = "ID"
-        lstPartnerships.SelectedIndex = 0
+        ListPartnerships(lstPartnerships, True)
 
         ProgramHelp.SetShowHelp(Me, True)
         ProgramHelp.SetHelpKeyword(Me, "InvestorListing.htm")
