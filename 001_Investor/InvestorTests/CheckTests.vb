@@ -32,6 +32,25 @@ Public Class CheckTests
     End Sub
 
     <Fact>
+    Public Sub PreCheckMaintenanceEditsAPendingCheck()
+        Dim mainForm As frmMain = StartProgram(Data)
+        StartChecks(mainForm, Now.Date)
+        mainForm.checkPreMaintenance.PerformClick()
+        Dim list As frmListChecks = Opened(Of frmListChecks)()
+        Assert.Equal("PRE-CHECK Maintenance", list.Text)
+        Assert.False(list.cmdReplace.Enabled)
+        Assert.Equal(2, list.lstChecks.Items.Count)
+        list.lstChecks.SelectedIndex = 1
+        list.cmdEdit.PerformClick()
+        Dim chk As frmCheckMaintenance = Opened(Of frmCheckMaintenance)()
+        Type(chk, chk.editAmount, "120")
+        chk.cmdSave.PerformClick()
+        Assert.Equal(120D, Sql("SELECT Amount FROM PreChecks WHERE CheckNumber = 2"))
+        Assert.Equal(0L, Sql("SELECT count(*) FROM Checks"))
+        mainForm.Close()
+    End Sub
+
+    <Fact>
     Public Sub StartWithNoInvestorToPayWritesNothing()
         Dim mainForm As frmMain = StartProgram(Data(0))
         StartChecks(mainForm, #1/15/2027#)
