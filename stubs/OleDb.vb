@@ -15,6 +15,15 @@ Namespace Global.System.Data.OleDb
         Public Sub New(ByVal ex As Exception)
             MyBase.New(ex.Message, ex)
         End Sub
+
+        ''' <summary>Does the work, and throws what SQLite refuses as Jet would.</summary>
+        Friend Shared Function Translated(Of T)(ByVal work As Func(Of T)) As T
+            Try
+                Return work()
+            Catch ex As SqliteException
+                Throw New OleDbException(ex)
+            End Try
+        End Function
     End Class
 
     Public Class OleDbConnection
@@ -129,11 +138,7 @@ Namespace Global.System.Data.OleDb
         End Function
 
         Public Function ExecuteNonQuery() As Integer
-            Try
-                Return Prepare().ExecuteNonQuery()
-            Catch ex As SqliteException
-                Throw New OleDbException(ex)
-            End Try
+            Return OleDbException.Translated(Function() Prepare().ExecuteNonQuery())
         End Function
     End Class
 
@@ -170,20 +175,12 @@ Namespace Global.System.Data.OleDb
 
         Public Function Fill(ByVal ds As DataSet, ByVal table As String) As Integer
             PrepareSelect()
-            Try
-                Return Sqlite.Fill(ds, table)
-            Catch ex As SqliteException
-                Throw New OleDbException(ex)
-            End Try
+            Return OleDbException.Translated(Function() Sqlite.Fill(ds, table))
         End Function
 
         Public Function FillSchema(ByVal ds As DataSet, ByVal type As SchemaType, ByVal table As String) As DataTable()
             PrepareSelect()
-            Try
-                Return Sqlite.FillSchema(ds, type, table)
-            Catch ex As SqliteException
-                Throw New OleDbException(ex)
-            End Try
+            Return OleDbException.Translated(Function() Sqlite.FillSchema(ds, type, table))
         End Function
 
         Private Sub PrepareChanges()
@@ -199,11 +196,7 @@ Namespace Global.System.Data.OleDb
 
         Public Function Update(ByVal table As DataTable) As Integer
             PrepareChanges()
-            Try
-                Return Sqlite.Update(table)
-            Catch ex As SqliteException
-                Throw New OleDbException(ex)
-            End Try
+            Return OleDbException.Translated(Function() Sqlite.Update(table))
         End Function
 
         Public Sub Dispose() Implements IDisposable.Dispose

@@ -20,6 +20,11 @@ Public Module Harness
         Directory.CreateDirectory(folder)
         Main.aPath = folder
         Sql(File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Investor.sql")))
+        ' A first run: the trial starts counting anew.
+        Try
+            DeleteSetting("DORLELIA", "Investor", "TrialDate2")
+        Catch
+        End Try
         Messages.Clear()
         answers.Clear()
     End Sub
@@ -48,10 +53,6 @@ Public Module Harness
         For Each text As String In statements
             Sql(text)
         Next
-        Try
-            DeleteSetting("DORLELIA", "Investor", "TrialDate2")
-        Catch
-        End Try
         Answer(Of frmTrial)(Sub(f) f.cmdTry.PerformClick())
         Answer(Of frmLogon)(Sub(f)
                                 f.txtPassword.Text = "default_password"
@@ -65,39 +66,37 @@ Public Module Harness
 
     ''' <summary>Answers the next modal dialog of type T with the given action.</summary>
     Public Sub Answer(Of T As Form)(ByVal act As Action(Of T))
-        answers.Add(Tuple.Create(Of Func(Of Form, Boolean), Action(Of Form))(Function(f) TypeOf f Is T, Sub(f) act(DirectCast(f, T))))
-        StartTicker()
+        Expect(Function(f) TypeOf f Is T, Sub(f) act(DirectCast(f, T)))
     End Sub
 
     ''' <summary>Answers the next print dialog with OK.</summary>
     Public Sub AnswerPrintDialog()
-        answers.Add(Tuple.Create(Of Func(Of Form, Boolean), Action(Of Form))(Function(f) f.GetType.Name = "DialogForm",
-                                                                           Sub(f) f.DialogResult = DialogResult.OK))
-        StartTicker()
+        Expect(Function(f) f.GetType.Name = "DialogForm", Sub(f) f.DialogResult = DialogResult.OK)
     End Sub
 
     ''' <summary>Answers the next message box with the given button, keeping its text in Messages.</summary>
     Public Sub AnswerMessage(Optional ByVal result As DialogResult = DialogResult.OK)
-        answers.Add(Tuple.Create(Of Func(Of Form, Boolean), Action(Of Form))(Function(f) f.GetType.Name = "MessageBoxForm",
-                                                                           Sub(f)
-                                                                               Messages.Add(MessageText(f))
-                                                                               f.DialogResult = result
-                                                                           End Sub))
-        StartTicker()
+        Expect(Function(f) f.GetType.Name = "MessageBoxForm",
+               Sub(f)
+                   Messages.Add(MessageText(f))
+                   f.DialogResult = result
+               End Sub)
     End Sub
 
-    Private Function MessageText(ByVal f As Form) As String
-        Dim fi As Reflection.FieldInfo = f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-        Return If(fi Is Nothing, f.Text, CStr(fi.GetValue(f)))
-    End Function
-
-    Private Sub StartTicker()
+    ''' <summary>Queues an answer for the next modal dialog and makes sure the ticker looks for it.</summary>
+    Private Sub Expect(ByVal matches As Func(Of Form, Boolean), ByVal act As Action(Of Form))
+        answers.Add(Tuple.Create(matches, act))
         If ticker Is Nothing Then
             ticker = New Timer With {.Interval = 50}
             AddHandler ticker.Tick, AddressOf Tick
         End If
         ticker.Start()
     End Sub
+
+    Private Function MessageText(ByVal f As Form) As String
+        Dim fi As Reflection.FieldInfo = f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Return If(fi Is Nothing, f.Text, CStr(fi.GetValue(f)))
+    End Function
 
     ''' <summary>
     ''' Gives the top modal dialog its answer; a dialog that no answer expects is closed and noted, so

@@ -4,10 +4,6 @@ Public Class StartTests
     <Fact>
     Public Sub FirstRunShowsThirtyDaysThenLogonLeadsIntoTheMainWindow()
         NewDatabase()
-        Try
-            DeleteSetting("DORLELIA", "Investor", "TrialDate2")
-        Catch
-        End Try
         Dim days As String = ""
         Answer(Of frmTrial)(Sub(f)
                                 days = f.lblDays.Text

@@ -50,7 +50,7 @@ Public Class frmInvestorListing
         rpt.Title = "INVESTOR LISTING"
         rpt.SubTitle = CStr(lstPartnerships.Text)
         For Each drP As Investors.PartnershipsRow In dsP.Partnerships
-            Dim rows() As DataRow = dsI.Tables("Investors").Select("PartnershipID = '" & Replace(drP.ID, "'", "''") & "'", "LastName, FirstName")
+            Dim rows() As DataRow = dsI.Tables("Investors").Select("PartnershipID = '" & Replace(drP.ID, "'", "''") & "'")
             If rows.Length > 0 Then
                 ' Each partnership starts with its ID and name and the column heads.
                 Dim head As New ReportText(drP.ID & "  " & drP.Name, 0)
