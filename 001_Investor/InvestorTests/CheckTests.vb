@@ -51,6 +51,22 @@ Public Class CheckTests
     End Sub
 
     <Fact>
+    Public Sub PreCheckAddedInMaintenanceTakesTheInvestorsPayee()
+        Dim mainForm As frmMain = StartProgram(Data)
+        mainForm.checkPreMaintenance.PerformClick()
+        Opened(Of frmListChecks)().cmdAdd.PerformClick()
+        Dim chk As frmCheckMaintenance = Opened(Of frmCheckMaintenance)()
+        Choose(chk.lstPartnerships, "Oak Street")
+        Choose(chk.lstInvestors, "Baker, Bob <222>-1 [OAK]")
+        chk.editAmount.Focus()
+        chk.editAmount.Text = "180"
+        chk.cmdSave.Focus()
+        chk.cmdSave.PerformClick()
+        Assert.Equal("Bob Baker:180", Sql("SELECT Name || ':' || Amount FROM PreChecks"))
+        mainForm.Close()
+    End Sub
+
+    <Fact>
     Public Sub StartWithNoInvestorToPayWritesNothing()
         Dim mainForm As frmMain = StartProgram(Data(0))
         StartChecks(mainForm, #1/15/2027#)

@@ -86,6 +86,27 @@ Public Class NavigatorTests
     End Sub
 
     <Fact>
+    Public Sub TransferRefusesAFirstRowPercentThatLeavesTheTotalShort()
+        Dim mainForm As frmMain = StartProgram("INSERT INTO Partnerships (ID, Name) VALUES ('OAK', 'Oak Street')", Two)
+        Dim nav As frmNavigate = Navigator(mainForm)
+        nav.lstInvestors.SelectedIndex = 0
+        nav.cmdTransferi.PerformClick()
+        Pump()
+        Dim tran As frmTransfer = Opened(Of frmTransfer)()
+        tran.lstNew_1.SelectedIndex = tran.lstNew_1.FindString("Able")
+        tran.lstNew_2.SelectedIndex = tran.lstNew_2.FindString("Baker")
+        tran.txtPct_1.Focus()
+        tran.txtPct_1.Text = "1"
+        tran.txtDist_1.Focus()
+        AnswerMessage()
+        tran.cmdSAVE.PerformClick()
+        Pump()
+        Assert.Equal({"Percentage allocated is different than original percentage."}, Messages)
+        Assert.Equal("10,15", Sql("SELECT group_concat(PartnerPercent) FROM Investors"))
+        mainForm.Close()
+    End Sub
+
+    <Fact>
     Public Sub DeletedInvestorAndPartnershipLeaveTheFile()
         Dim mainForm As frmMain = StartProgram("INSERT INTO Partnerships (ID, Name) VALUES ('OAK', 'Oak Street')", Two)
         Dim nav As frmNavigate = Navigator(mainForm)

@@ -40,6 +40,33 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub EndedTrialShowsItsDaysAndLeavesTryDisabled()
+        NewDatabase()
+        SaveSetting("DORLELIA", "Investor", "TrialDate2", Now.Date.AddDays(-40))
+        Main.TrialCancel = False
+        Dim days As String = ""
+        Dim tryEnabled As Boolean = True
+        Answer(Of frmTrial)(Sub(f)
+                                days = f.lblDays.Text
+                                ' The window manager activates the dialog a moment after it shows, and
+                                ' its Activated disables TRY; five seconds is long enough to wait.
+                                Dim shown As Date = Now
+                                While f.cmdTry.Enabled AndAlso (Now - shown).TotalSeconds < 5
+                                    Application.DoEvents()
+                                End While
+                                tryEnabled = f.cmdTry.Enabled
+                                ' A disabled TRY leads nowhere: only CANCEL closes the dialog.
+                                f.cmdTry.PerformClick()
+                                f.cmdCancel.PerformClick()
+                            End Sub)
+        Main.Initialize_Program()
+        Assert.Equal("-10", days)
+        Assert.False(tryEnabled)
+        Assert.True(Main.TrialCancel)
+        Main.TrialCancel = False
+    End Sub
+
+    <Fact>
     Public Sub BuyIsAnsweredUnpaidAndTheTrialStays()
         Dim mainForm As frmMain = StartProgram()
         mainForm.mnuBuy.PerformClick()

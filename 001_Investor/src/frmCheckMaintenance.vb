@@ -176,9 +176,11 @@ Public Class frmCheckMaintenance
         ' are read.
         Me.BindingContext(dsC, "Checks").EndCurrentEdit()
         Try
-            ' The list selections are not bound, so they are copied into the row here.
+            ' The list selections are not bound, so they are copied into the row here, with the payee
+            ' that choosing an investor puts in the Name box.
             dsC.Tables("Checks").Rows(0)("ID") = lstPartnerships.SelectedValue
             dsC.Tables("Checks").Rows(0)("Key") = lstInvestors.SelectedValue
+            dsC.Tables("Checks").Rows(0)("Name") = editName.Text
             If CInt(dsC.Tables("Checks").Rows(0)("Replacing")) <> 0 And Not CBool(dsC.Tables("Checks").Rows(0)("Replaced")) Then
                 ' This gives a memo like "REPLACED CHECK #1042 ON" followed by the check date.
                 dsC.Tables("Checks").Rows(0)("CheckMemo") = "REPLACED CHECK #" & CStr(dsC.Tables("Checks").Rows(0)("Replacing")) & " ON " & CDate(dsC.Tables("Checks").Rows(0)("CheckDate")).Date

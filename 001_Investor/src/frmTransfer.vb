@@ -251,7 +251,7 @@ Partial Class frmTransfer
 
     End Sub
 
-    Private Sub txtPct_1_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPct_2.Leave, txtPct_3.Leave, txtPct_4.Leave, txtPct_5.Leave, txtPct_6.Leave, txtPct_7.Leave, txtPct_8.Leave, txtPct_9.Leave, txtPct_10.Leave
+    Private Sub txtPct_1_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPct_1.Leave, txtPct_2.Leave, txtPct_3.Leave, txtPct_4.Leave, txtPct_5.Leave, txtPct_6.Leave, txtPct_7.Leave, txtPct_8.Leave, txtPct_9.Leave, txtPct_10.Leave
         CalcTotals()
     End Sub
 
