@@ -32,6 +32,8 @@ namespace ReflectionIT.Common.Reporting
 			this.mItems = new ReportItemCollection();
 			this.mDocument = new PrintDocument();
 			this.mDocument.PrintPage += new PrintPageEventHandler(PrintPage);
+			// Every print starts from the first row, the preview dialog's own print button too.
+			this.mDocument.BeginPrint += delegate { this.mCurrentReportRow = 0; this.mPage = 0; };
 			this.DefaultFont = new Font("Courier New", 10);
 			// Margins are in hundredths of an inch, so 55 is 0.55 inch on each side.
 			this.DefaultPageSettings.Margins.Top = 55;
@@ -110,7 +112,8 @@ namespace ReflectionIT.Common.Reporting
 		/// </summary>
 		public virtual void Preview()
 		{
-			this.Preview(new PrintPreviewDialog());
+			using (PrintPreviewDialog dialog = new PrintPreviewDialog())
+				this.Preview(dialog);
 		}
 
 		/// <summary>
@@ -188,8 +191,8 @@ namespace ReflectionIT.Common.Reporting
 		/// <param name="ev"></param>
 		protected void OnNewPage(PrintPageEventArgs ev, ref float y)
 		{
-			// The header items are created anew on every page and are never disposed here,
-			// including the bold font and border pen.
+			// The header items are created anew on every page and disposed, with their bold font
+			// and border pen, once they are drawn.
 			ReportItemCollection Group = new ReportItemCollection();
 
 			// Right is the width reserved for the page number and date values; Left places their
@@ -242,6 +245,7 @@ namespace ReflectionIT.Common.Reporting
 			{
 				y += RI.Print(ev, ev.MarginBounds.Left, y, DefaultFont);
 			}
+			Group.Dispose();
 		}
 
 		/// <summary>

@@ -76,7 +76,7 @@ namespace ReflectionIT.Common.Reporting
 			// rectangle waarin tekst wordt geplaats, rectangle+margin.left/right is gelijk aan Width
 			RectangleF r = new RectangleF(this.Left + x + this.Margin.Left, 
 				y + this.Margin.Top, 
-				tWidth - this.Margin.Right, 
+				this.Width - this.Margin.Right, 
 				this.Heigth - this.Margin.Bottom);
 
 			// geen printing buiten marge
@@ -92,6 +92,7 @@ namespace ReflectionIT.Common.Reporting
 					SF.Alignment = StringAlignment.Far;
 				
 				ev.Graphics.DrawString(this.Text, font, this.ForeColor, r, SF);
+				SF.Dispose();
 			}
 
 			if (isFirst)
