@@ -2,8 +2,6 @@
 ' place of System.Data.OleDb's for the program and hand the work on to SQLite through
 ' Mono.Data.Sqlite, so Investor.mdb is a SQLite file.
 Imports System.Data.Common
-Imports System.Globalization
-Imports System.Text.RegularExpressions
 Imports Mono.Data.Sqlite
 
 Namespace Global.System.Data.OleDb
@@ -64,7 +62,7 @@ Namespace Global.System.Data.OleDb
     End Class
 
     Public Class OleDbTransaction
-        Private ReadOnly tran As SqliteTransaction
+        Friend ReadOnly tran As SqliteTransaction
 
         Friend Sub New(ByVal t As SqliteTransaction)
             tran = t
@@ -72,6 +70,10 @@ Namespace Global.System.Data.OleDb
 
         Public Sub Commit()
             tran.Commit()
+        End Sub
+
+        Public Sub Rollback()
+            tran.Rollback()
         End Sub
     End Class
 
@@ -97,6 +99,7 @@ Namespace Global.System.Data.OleDb
 
     Public Class OleDbCommand
         Public Connection As OleDbConnection
+        Public Transaction As OleDbTransaction
         Public CommandType As CommandType = CommandType.Text
         Public CommandText As String
         Public ReadOnly Parameters As New OleDbParameterCollection()
@@ -120,14 +123,14 @@ Namespace Global.System.Data.OleDb
         End Sub
 
         ''' <summary>
-        ''' Brings the SQLite command up to date: Jet date literals become the text form in which dates
-        ''' are stored, and the parameters bind by position to the ? placeholders.
+        ''' Brings the SQLite command up to date: a connection and transaction given to it are used, and
+        ''' the parameters bind by position to the ? placeholders.
         ''' </summary>
         Friend Function Prepare() As SqliteCommand
+            If Connection IsNot Nothing Then Sqlite.Connection = Connection.Sqlite
+            If Transaction IsNot Nothing Then Sqlite.Transaction = Transaction.tran
             If built Then Return Sqlite
-            Sqlite.Connection = Connection.Sqlite
-            Sqlite.CommandText = Regex.Replace(CommandText, "#([^#]+)#", _
-                Function(m) "'" & Date.Parse(m.Groups(1).Value, CultureInfo.CurrentCulture).ToString("yyyy-MM-dd HH:mm:ss.FFFFFFF", CultureInfo.InvariantCulture) & "'")
+            Sqlite.CommandText = CommandText
             Sqlite.Parameters.Clear()
             For Each p As OleDbParameter In Parameters
                 Dim sp As New SqliteParameter()
@@ -166,6 +169,15 @@ Namespace Global.System.Data.OleDb
             End Get
             Set(ByVal value As Boolean)
                 Sqlite.ContinueUpdateOnError = value
+            End Set
+        End Property
+
+        Public Property AcceptChangesDuringUpdate() As Boolean
+            Get
+                Return Sqlite.AcceptChangesDuringUpdate
+            End Get
+            Set(ByVal value As Boolean)
+                Sqlite.AcceptChangesDuringUpdate = value
             End Set
         End Property
 

@@ -95,6 +95,31 @@ Public Class CheckTests
     End Sub
 
     <Fact>
+    Public Sub PostingThatFailsPartWayWritesNothing()
+        Dim mainForm As frmMain = StartProgram(Data)
+        StartChecks(mainForm, #1/15/2027#)
+        ' The year-to-date update is refused after the checks are written.
+        Sql("CREATE TRIGGER NoYTD BEFORE UPDATE ON Investors BEGIN SELECT RAISE(ABORT, 'refused'); END")
+        mainForm.checkPost.PerformClick()
+        Dim post As frmPostChecks = Opened(Of frmPostChecks)()
+        post.dtFrom.Value = #1/1/2027#
+        post.dtTo.Value = #1/31/2027#
+        AnswerMessage()
+        post.cmdPost.PerformClick()
+        Assert.StartsWith("A Severe ERROR Ocurred while posting checks:", Messages(1))
+        Assert.Equal(0L, Sql("SELECT count(*) FROM Checks"))
+        Assert.Equal(2L, Sql("SELECT count(*) FROM PreChecks"))
+
+        ' Nothing was left half done: posting again, once the update is allowed, posts each check once.
+        Sql("DROP TRIGGER NoYTD")
+        post.cmdPost.PerformClick()
+        Assert.Equal("1,2", Sql("SELECT group_concat(CheckNumber) FROM Checks"))
+        Assert.Equal(0L, Sql("SELECT count(*) FROM PreChecks"))
+        Assert.Equal(100D, Sql("SELECT DistYTD FROM Investors WHERE TIN = '111'"))
+        mainForm.Close()
+    End Sub
+
+    <Fact>
     Public Sub PreCheckRegisterAndPrintChecksPrintThePendingChecks()
         Dim mainForm As frmMain = StartProgram(Data)
         StartChecks(mainForm, #1/15/2027#)

@@ -13,7 +13,7 @@ Public Class MaintenanceTests
         Dim list As frmListChecks = Opened(Of frmListChecks)()
         list.cmdAdd.PerformClick()
         Dim chk As frmCheckMaintenance = Opened(Of frmCheckMaintenance)()
-        Choose(chk.lstPartnerships, "Oak Street")
+        ' The only partnership is selected from the start, with its investors.
         Choose(chk.lstInvestors, "Able, Ann <111>-1 [OAK]")
         Type(chk, chk.editAmount, "500", chk.editWith, "50", chk.editPeriod, "JANUARY")
         chk.cmdSave.PerformClick()
@@ -35,6 +35,25 @@ Public Class MaintenanceTests
         Assert.Equal(0L, Sql("SELECT count(*) FROM Checks"))
         Assert.Equal(0D, Sql("SELECT DistYTD FROM Investors"))
         Assert.Equal(0D, Sql("SELECT WithYTD FROM Investors"))
+        mainForm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub CheckWhoseSaveFailsPartWayIsNotWrittenAndCanBeSavedAgain()
+        Dim mainForm As frmMain = StartProgram(Data)
+        ' The check number is refused after the check and its year-to-date are written.
+        Sql("CREATE TRIGGER NoNumber BEFORE UPDATE ON Control BEGIN SELECT RAISE(ABORT, 'refused'); END")
+        AnswerMessage()
+        Dim list As frmListChecks = AddCheck(mainForm)
+        Assert.Single(Messages)
+        Assert.Equal(0L, Sql("SELECT count(*) FROM Checks"))
+        Assert.Equal(0D, Sql("SELECT DistYTD FROM Investors"))
+
+        Sql("DROP TRIGGER NoNumber")
+        Opened(Of frmCheckMaintenance)().cmdSave.PerformClick()
+        Assert.Equal("1001:500", Sql("SELECT CheckNumber || ':' || Amount FROM Checks"))
+        Assert.Equal(1001, Sql("SELECT LastCheckNumber FROM Control"))
+        Assert.Equal(500D, Sql("SELECT DistYTD FROM Investors"))
         mainForm.Close()
     End Sub
 

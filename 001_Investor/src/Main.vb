@@ -500,20 +500,23 @@ Public Module Main
 
     ''' <summary>
     ''' Add True posts a check and False reverses it. Reversing 100 with 10 withheld lowers DistYTD
-    ''' by 100 and WithYTD by 10. An unknown id changes nothing.
+    ''' by 100 and WithYTD by 10. An unknown id changes nothing. Given a transaction on CN, the
+    ''' investor is read and written within it.
     ''' </summary>
-    Sub UpdateYTD(ByVal id As Long, ByVal amount As Decimal, ByVal wth As Decimal, ByVal Add As Boolean)
+    Sub UpdateYTD(ByVal id As Long, ByVal amount As Decimal, ByVal wth As Decimal, ByVal Add As Boolean, Optional ByVal tran As OleDb.OleDbTransaction = Nothing)
         Dim YDa As OleDb.OleDbDataAdapter
         Dim YDs As DataSet
         Dim YCm As OleDb.OleDbCommandBuilder
 
         YDa = New OleDb.OleDbDataAdapter("SELECT * from Investors WHERE Key = " & id, CN.ConnectionString)
+        If Not IsNothing(tran) Then YDa.SelectCommand.Connection = CN : YDa.SelectCommand.Transaction = tran
         YDs = New DataSet("Investors")
         YDa.Fill(YDs, "Investors")
         YCm = New OleDb.OleDbCommandBuilder(YDa)
         YCm.QuotePrefix = "["
         YCm.QuoteSuffix = "]"
         YDa.UpdateCommand = YCm.GetUpdateCommand
+        If Not IsNothing(tran) Then YDa.UpdateCommand.Connection = CN : YDa.UpdateCommand.Transaction = tran
         If YDs.Tables("Investors").Rows.Count > 0 Then
             'Removes the commision the check
             With YDs.Tables("Investors").Rows(0)
@@ -540,7 +543,7 @@ Public Module Main
         'Create select for PreChecks
         sql = "SELECT * FROM PreChecks"
         ' The end bound runs to 11:59:59 pm, so checks dated any time on the end day are included.
-        sql &= " WHERE CheckDate BETWEEN #" & sdate.Date & "# AND #" & edate.Date & " 11:59:59 pm#"
+        sql &= " WHERE CheckDate BETWEEN ? AND ?"
         'Select by ID (Partnership or Investor)
         If Trim(id) <> "" And id <> "0" Then
             sql &= " AND ID = ?"
@@ -556,6 +559,8 @@ Public Module Main
         sql &= " ORDER BY CheckNumber"
         'Start with prechecks (get all columns and copy fast)
         PRDA = New OleDb.OleDbDataAdapter(sql, CN.ConnectionString)
+        PRDA.SelectCommand.Parameters.AddWithValue("FromDate", sdate.Date)
+        PRDA.SelectCommand.Parameters.AddWithValue("ToDate", edate.Date.Add(New TimeSpan(23, 59, 59)))
         If Trim(id) <> "" And id <> "0" Then
             PRDA.SelectCommand.Parameters.AddWithValue("ID", id)
         End If
@@ -571,12 +576,12 @@ Public Module Main
         DCPCB = New OleDb.OleDbCommandBuilder(PRDA)
         DCPCB.QuotePrefix = "["
         DCPCB.QuoteSuffix = "]"
-        PRDA.InsertCommand = DCPCB.GetDeleteCommand
+        PRDA.DeleteCommand = DCPCB.GetDeleteCommand
 
         Try
             rc = PRDA.Fill(ds, "PreChecks")
-        Catch
-            MsgBox("There are no checks to post with the entered parameters.")
+        Catch exF As Exception
+            MsgBox("Error reading the checks to post: " & exF.Message)
             Exit Sub
         End Try
         If rc = 0 Then
@@ -593,9 +598,13 @@ Public Module Main
         IRCB.QuoteSuffix = "]"
         IRDA.UpdateCommand = IRCB.GetUpdateCommand
 
-        'Begin transaction Processing
+        'Begin transaction Processing: the checks, the year-to-date totals and the posted pre-checks
+        'are written on CN within it, so they stand or fall together
         Dim tran As OleDb.OleDbTransaction
         tran = CN.BeginTransaction()
+        For Each cmd As OleDb.OleDbCommand In New OleDb.OleDbCommand() {CRDA.InsertCommand, IRDA.UpdateCommand, PRDA.DeleteCommand}
+            cmd.Connection = CN : cmd.Transaction = tran
+        Next
 
         If Not IsNothing(lst) Then lst.Items.Clear()
         For Each PRRow In ds.Tables("PreChecks").Rows
@@ -613,7 +622,7 @@ Public Module Main
                 IRRow(0).Item("DistYTD") += CDec(PRRow.Item("Amount"))
                 IRRow(0).Item("WithYTD") += CDec(PRRow.Item("Withholding"))
             Catch exIRU As Exception
-                lst.Items.Add("ERROR: Key=" & PRRow.Item("Key") & ", Message= " & exIRU.Message)
+                If Not IsNothing(lst) Then lst.Items.Add("ERROR: Key=" & PRRow.Item("Key") & ", Message= " & exIRU.Message)
             End Try
         Next
         CRDA.ContinueUpdateOnError = True
@@ -621,6 +630,7 @@ Public Module Main
             rc = CRDA.Update(ds, "Checks")
             rc = IRDA.Update(dsc, "Investors") 'YTD
         Catch exU As Exception
+            tran.Rollback()
             MsgBox("A Severe ERROR Ocurred while posting checks: " & exU.Message)
             Exit Sub
         End Try
@@ -652,7 +662,13 @@ Public Module Main
             If Not IsNothing(lst) Then lst.Items.Add(sMsg)
         Next
 
-        rc = PRDA.Update(ds, "PreChecks")
+        Try
+            rc = PRDA.Update(ds, "PreChecks")
+        Catch exU As Exception
+            tran.Rollback()
+            MsgBox("A Severe ERROR Ocurred while posting checks: " & exU.Message)
+            Exit Sub
+        End Try
         For Each PRRow In ds.Tables("PreChecks").Rows
             Console.WriteLine(PRRow.RowError.ToString)
         Next

@@ -100,6 +100,8 @@ Public Class frmCheckMaintenance
                     End If
                 Next
             End If
+            ' With no partnership found above, the investors are those of the one selected.
+            If IsNothing(lstInvestors.DataSource) Then GetInvestors()
             If Replacing Then
                 'copy the payment data of the check being replaced
                 daO = New OleDbDataAdapter("SELECT * FROM Checks WHERE CheckNumber = " & Replacing, CN.ConnectionString)
@@ -175,7 +177,17 @@ Public Class frmCheckMaintenance
         ' Pending edits in the bound controls must be committed to the row before its values
         ' are read.
         Me.BindingContext(dsC, "Checks").EndCurrentEdit()
+        ' The check, the year-to-date totals, Control and the replaced check are written on CN
+        ' within one transaction, so a failed step leaves none of them written; the rows keep their
+        ' changes, so SAVE can be tried again.
+        Dim tran As OleDbTransaction = CN.BeginTransaction()
         Try
+            For Each da As OleDbDataAdapter In New OleDbDataAdapter() {daC, daCtl, daO}
+                da.AcceptChangesDuringUpdate = False
+                For Each cmd As OleDbCommand In New OleDbCommand() {da.InsertCommand, da.UpdateCommand}
+                    If Not IsNothing(cmd) Then cmd.Connection = CN : cmd.Transaction = tran
+                Next
+            Next
             ' The list selections are not bound, so they are copied into the row here, with the payee
             ' that choosing an investor puts in the Name box.
             dsC.Tables("Checks").Rows(0)("ID") = lstPartnerships.SelectedValue
@@ -199,7 +211,7 @@ Public Class frmCheckMaintenance
                 If rc <> MsgBoxResult.Yes Then
                     ' rc keeps its default unless the replacement prompt was answered, so only
                     ' a replacement sent to PreChecks skips the YTD update here.
-                    UpdateYTD(dsC.Tables("Checks").Rows(0)("Key"), dsC.Tables("Checks").Rows(0)("Amount"), dsC.Tables("Checks").Rows(0)("Withholding"), True)
+                    UpdateYTD(dsC.Tables("Checks").Rows(0)("Key"), dsC.Tables("Checks").Rows(0)("Amount"), dsC.Tables("Checks").Rows(0)("Withholding"), True, tran)
                 End If
                 ' Control is updated only after the check row has been written, so a failed
                 ' insert does not use up a check number.
@@ -215,8 +227,8 @@ Public Class frmCheckMaintenance
                 ' Editing backs out the original amounts and then applies the new ones. Base
                 ' 500/50 and new 600/60 nets to +100/+10, and this still holds if the investor
                 ' changed.
-                UpdateYTD(dsBase.Tables("Checks").Rows(0)("Key"), dsBase.Tables("Checks").Rows(0)("Amount"), dsBase.Tables("Checks").Rows(0)("Withholding"), False)
-                UpdateYTD(dsC.Tables("Checks").Rows(0)("Key"), dsC.Tables("Checks").Rows(0)("Amount"), dsC.Tables("Checks").Rows(0)("Withholding"), True)
+                UpdateYTD(dsBase.Tables("Checks").Rows(0)("Key"), dsBase.Tables("Checks").Rows(0)("Amount"), dsBase.Tables("Checks").Rows(0)("Withholding"), False, tran)
+                UpdateYTD(dsC.Tables("Checks").Rows(0)("Key"), dsC.Tables("Checks").Rows(0)("Amount"), dsC.Tables("Checks").Rows(0)("Withholding"), True, tran)
             End If
             'A CHECK HAS BEEN REPLACED BY THE NEW CHECK
             If Replacing Then
@@ -229,7 +241,7 @@ Public Class frmCheckMaintenance
                 If MsgBox("Do you want to void the check that this check is replacing?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                     dsC.Tables("OldCheck").Rows(0)("VoidDate") = Now.Date
                     'UPDATE THE YTD INVESTOR
-                    UpdateYTD(dsBase.Tables("Checks").Rows(0)("Key"), dsBase.Tables("Checks").Rows(0)("Amount"), dsBase.Tables("Checks").Rows(0)("Withholding"), False)
+                    UpdateYTD(dsBase.Tables("Checks").Rows(0)("Key"), dsBase.Tables("Checks").Rows(0)("Amount"), dsBase.Tables("Checks").Rows(0)("Withholding"), False, tran)
                 End If
                 ' The old check is saved last, after the new check and the YTD changes.
                 a = daO.Update(dsC, "OldCheck")
@@ -238,10 +250,12 @@ Public Class frmCheckMaintenance
                     GoTo DONE
                 End If
             End If
+            tran.Commit() : tran = Nothing
             Me.Close()
         Catch eX As OleDbException
-            ' Every OleDbException is reported as a duplicate check number.
-            MsgBox("You are trying to add a Check with the same Check # as an existing Check.")
+            ' An OleDbException is most often a duplicate check number; the database's own words
+            ' follow.
+            MsgBox("You are trying to add a Check with the same Check # as an existing Check." & vbCrLf & eX.Message)
         Catch eX As Exception
             Console.WriteLine(eX.GetType().ToString())
             MsgBox(eX.Message)
@@ -249,6 +263,7 @@ Public Class frmCheckMaintenance
 ' The list is refreshed on success, on failure and after exceptions, so frm must be set before
 ' Save.
 DONE:
+        If Not IsNothing(tran) Then tran.Rollback()
         'REBIND CHECKS LIST
         frm.GetChecks()
 
