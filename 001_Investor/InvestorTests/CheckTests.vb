@@ -125,11 +125,7 @@ Public Class CheckTests
         StartChecks(mainForm, #1/15/2027#)
         mainForm.rptPreCheck.PerformClick()
         Dim reg As frmPreCheckRegister = Opened(Of frmPreCheckRegister)()
-        Dim pages As Integer = 0
-        Answer(Of PrintPreviewDialog)(Sub(f)
-                                          pages = f.PrintPreviewControl.Document.PrinterSettings.MaximumPage
-                                          f.Close()
-                                      End Sub)
+        Answer(Of PrintPreviewDialog)(Sub(f) f.Close())
         reg.cmdDisplay.PerformClick()
 
         Dim prn As New frmPrintChecks()
@@ -139,6 +135,17 @@ Public Class CheckTests
         AnswerPrintDialog()
         prn.cmdPrint.PerformClick()
         Assert.Equal(2, prn.ProgressBar1.Value)
+        ' A print cancelled in its dialog prints nothing; the next one prints the checks once more.
+        Dim pages As Integer = 0
+        Dim doc As Drawing.Printing.PrintDocument = CType(GetType(frmPrintChecks).GetField("prdoc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(prn), Drawing.Printing.PrintDocument)
+        AddHandler doc.PrintPage, Sub() pages += 1
+        For Each result As DialogResult In {DialogResult.Cancel, DialogResult.OK}
+            AnswerMessage(DialogResult.Yes)
+            AnswerPrintDialog(result)
+            prn.cmdPrint.PerformClick()
+            Assert.Equal(2, prn.ProgressBar1.Value)
+        Next
+        Assert.Equal(1, pages)
         Assert.Empty(Messages.Where(Function(m) m.StartsWith("unexpected")))
         mainForm.Close()
     End Sub

@@ -56,7 +56,12 @@ Public Class EditTests
     Public Sub LayoutEditorSavesThePositionsThatTheSampleCheckPrints()
         Dim mainForm As frmMain = StartProgram()
         Answer(Of CheckLayout)(Sub(f)
-                                   f.lblDate.Left = 600
+                                   f.lblDate.Left = 599
+                                   ' The arrow keys nudge the label under the mouse, wherever the focus is: the
+                                   ' key goes the way the message loop sends it.
+                                   Cursor.Position = f.lblDate.PointToScreen(New Drawing.Point(2, 2))
+                                   f.cmdSave.Focus()
+                                   f.cmdSave.PreProcessMessage(Message.Create(f.cmdSave.Handle, &H100, New IntPtr(Keys.Right), IntPtr.Zero))
                                    f.cmdSave.PerformClick()
                                    f.cmdExit.PerformClick()
                                End Sub)

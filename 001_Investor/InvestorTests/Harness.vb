@@ -69,9 +69,9 @@ Public Module Harness
         Expect(Function(f) TypeOf f Is T, Sub(f) act(DirectCast(f, T)))
     End Sub
 
-    ''' <summary>Answers the next print dialog with OK.</summary>
-    Public Sub AnswerPrintDialog()
-        Expect(Function(f) f.GetType.Name = "DialogForm", Sub(f) f.DialogResult = DialogResult.OK)
+    ''' <summary>Answers the next print dialog with the given button.</summary>
+    Public Sub AnswerPrintDialog(Optional ByVal result As DialogResult = DialogResult.OK)
+        Expect(Function(f) f.GetType.Name = "DialogForm", Sub(f) f.DialogResult = result)
     End Sub
 
     ''' <summary>Answers the next message box with the given button, keeping its text in Messages.</summary>

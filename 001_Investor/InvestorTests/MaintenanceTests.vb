@@ -80,4 +80,27 @@ Public Class MaintenanceTests
         Assert.Equal(2, Messages.Count)
         mainForm.Close()
     End Sub
+
+    <Fact>
+    Public Sub RegisterOfAllPartnershipsPagesAndTotalsEachOnce()
+        Dim mainForm As frmMain = StartProgram(Data(0), "INSERT INTO Partnerships (ID, Name) VALUES ('ELM', 'Elm Street')",
+            "INSERT INTO Checks (CheckNumber, ID, Key, Name, CheckDate, Amount, Withholding, CheckMemo, Replacing, Replaced) VALUES " &
+            "(1, 'OAK', 1, 'Ann Able', '2026-12-01 00:00:00', 100, 0, '', 0, 0), (2, 'ELM', 2, 'Bob Baker', '2026-12-01 00:00:00', 200, 0, '', 0, 0), " &
+            "(3, 'OAK', 1, 'Ann Able', '2026-12-01 00:00:00', 300, 0, '', 0, 0)")
+        mainForm.rptBank.PerformClick()
+        Dim reg As frmCheckRegister = Opened(Of frmCheckRegister)()
+        reg.lstPartnerships.SelectedIndex = 0
+        reg.dtFrom.Value = #12/1/2026#
+        reg.dtTo.Value = #12/1/2026#
+        Dim pages As Integer = 0
+        Answer(Of PrintPreviewDialog)(Sub(f)
+                                          AddHandler f.Document.PrintPage, Sub() pages += 1
+                                          f.Document.PrintController = New Drawing.Printing.PreviewPrintController()
+                                          f.Document.Print()
+                                          f.Close()
+                                      End Sub)
+        reg.cmdDisplay.PerformClick()
+        Assert.Equal(2, pages)
+        mainForm.Close()
+    End Sub
 End Class

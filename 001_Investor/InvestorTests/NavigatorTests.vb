@@ -57,6 +57,11 @@ Public Class NavigatorTests
     Public Sub TransferMovesTheInterestAndTheValidatorRefusesABadPercent()
         Dim mainForm As frmMain = StartProgram("INSERT INTO Partnerships (ID, Name) VALUES ('OAK', 'Oak Street')", Two)
         Dim nav As frmNavigate = Navigator(mainForm)
+        nav.lstInvestors.SelectedIndex = -1
+        AnswerMessage()
+        nav.cmdTransferi.PerformClick()
+        Assert.Equal({"You must select an investor to transfer."}, Messages)
+        Messages.Clear()
         nav.lstInvestors.SelectedIndex = 0
         nav.cmdTransferi.PerformClick()
         Pump()

@@ -5,11 +5,11 @@ Public Class ReportTests
 
     Private Shared ReadOnly Data() As String = {
         "INSERT INTO Partnerships (ID, Name) VALUES ('OAK', 'Oak Street'), ('ELM', 'Elm Street'), ('ASH', 'Ash Street')",
-        "INSERT INTO Investors (PartnershipID, TIN, Sequence, FirstName, LastName, DisplayName, Payee, Address1, Address2, Address3, City, State, Zip, PartnerPercent, RegularDist, Withholding, Status, DistYTD) VALUES " &
-        "('OAK', '111', 1, 'Ann', 'Able', 'Able, Ann <111>-1 [OAK]', 'Ann Able', '1 Main St', '', '', 'Town', 'TX', '75001', 10, 100, 0, 1, 0), " &
-        "('OAK', '222', 1, 'Bob', 'Baker', 'Baker, Bob <222>-1 [OAK]', 'Bob Baker', '2 Main St', '', '', 'Town', 'TX', '75001', 15, 150, 0, 1, 0), " &
-        "('ELM', '333', 1, 'Cal', 'Cole', 'Cole, Cal <333>-1 [ELM]', 'Cal Cole', '3 Main St', '', '', 'Town', 'TX', '75001', 20, 200, 0, 0, 0), " &
-        "('ELM', '444', 1, 'Dee', 'Dunn', 'Dunn, Dee <444>-1 [ELM]', 'Dee Dunn', '4 Main St', '', '', 'Town', 'TX', '75001', 5, 75, 0, 1, 0)"}
+        "INSERT INTO Investors (PartnershipID, TIN, Sequence, FirstName, LastName, DisplayName, Payee, Address1, City, State, Zip, PartnerPercent, RegularDist, Withholding, Status, DistYTD) VALUES " &
+        "('OAK', '111', 1, 'Ann', 'Able', 'Able, Ann <111>-1 [OAK]', 'Ann Able', '1 Main St', 'Town', 'TX', '75001', 10, 100, 0, 1, 0), " &
+        "('OAK', '222', 1, 'Bob', 'Baker', 'Baker, Bob <222>-1 [OAK]', 'Bob Baker', '2 Main St', 'Town', 'TX', '75001', 15, 150, 0, 1, 0), " &
+        "('ELM', '333', 1, 'Cal', 'Cole', 'Cole, Cal <333>-1 [ELM]', 'Cal Cole', '3 Main St', 'Town', 'TX', '75001', 20, 200, 0, 0, 0), " &
+        "('ELM', '444', 1, 'Dee', 'Dunn', 'Dunn, Dee <444>-1 [ELM]', 'Dee Dunn', '4 Main St', 'Town', 'TX', '75001', 5, 75, 0, 1, 0)"}
 
     <Fact>
     Public Sub InvestorListingGroupsEveryPartnershipsInvestors()
@@ -44,11 +44,19 @@ Public Class ReportTests
         lbl.cmdPrint.PerformClick()
         Assert.Equal({"Nothing selected for prininting."}, Messages)
 
+        ' Their second and third address lines are empty.
         lbl.lstPartnerships.SetItemChecked(lbl.lstPartnerships.FindStringExact("Oak Street"), True)
         Assert.Equal(2, lbl.lstInvestors.Items.Count)
         AnswerPrintDialog()
         lbl.cmdPrint.PerformClick()
         Assert.Single(Messages)
+
+        lbl.lstPartnerships.SetItemChecked(lbl.lstPartnerships.FindStringExact("Oak Street"), False)
+        lbl.lstPartnerships.SetItemChecked(lbl.lstPartnerships.FindStringExact("Ash Street"), True)
+        AnswerPrintDialog()
+        AnswerMessage()
+        lbl.cmdPrint.PerformClick()
+        Assert.Equal("There are no investors to print labels for.", Messages(1))
         mainForm.Close()
     End Sub
 

@@ -28,6 +28,29 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub LogonThatCannotReadThePasswordSaysWhy()
+        NewDatabase()
+        Sql("DELETE FROM Control")
+        Answer(Of frmTrial)(Sub(f) f.cmdTry.PerformClick())
+        Answer(Of frmLogon)(Sub(f)
+                                f.txtPassword.Text = "default_password"
+                                f.cmdLogon.PerformClick()
+                                f.Close()
+                            End Sub)
+        AnswerMessage()
+        Main.Initialize_Program()
+        Assert.Single(Messages)
+        Assert.StartsWith("Error reading the user name and password: ", Messages(0))
+    End Sub
+
+    <Fact>
+    Public Sub OlderDatabaseGetsTheLaterUpgradesAtStart()
+        Dim mainForm As frmMain = StartProgram("ALTER TABLE Investors DROP COLUMN Payee")
+        Assert.Equal(1L, Sql("SELECT count(*) FROM pragma_table_info('Investors') WHERE name = 'Payee'"))
+        mainForm.Close()
+    End Sub
+
+    <Fact>
     Public Sub CancelOnTheTrialDialogEndsBeforeTheDatabase()
         NewDatabase()
         Main.TrialCancel = False

@@ -123,12 +123,14 @@ Public Class CheckLayout
 
 	Private Sub cmdExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdExit.Click
 		' If the save chosen here fails, dirty stays set and the Closing handler raised by
-		' Me.Close asks again.
+		' Me.Close asks again; changes declined here are not asked about again.
 		If dirty Then
 			Select Case MsgBox("Do you want to save your changes?", MsgBoxStyle.YesNoCancel)
 				Case MsgBoxResult.Yes
 					'Save
 					cmdSave_Click(sender, e)
+				Case MsgBoxResult.No
+					dirty = False
 				Case MsgBoxResult.Cancel
 					Exit Sub
 			End Select
@@ -172,6 +174,8 @@ Public Class CheckLayout
 
     Private Sub CheckLayout_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles pnlCheckLayout.DragDrop
         Dim pnlBox As Panel = DirectCast(sender, Panel)
+        ' Only a label dragged from this panel is placed; anything dropped from outside is ignored.
+        If Not e.Data.GetDataPresent(GetType(Label)) Then Exit Sub
         ' Drop coordinates arrive in screen space and are converted to panel space. The label's
         ' top-left corner lands on the cursor, not on the point where it was grabbed.
         lblCurrent.Location = pnlBox.PointToClient(New Point(e.X, e.Y))
@@ -196,6 +200,18 @@ Public Class CheckLayout
         lblBox.BringToFront()
         lblBox.Focus()
     End Sub
+
+    ''' <summary>
+    ''' A label takes no focus, so the arrow keys reach the label under the mouse from here.
+    ''' </summary>
+    Protected Overrides Function ProcessCmdKey(ByRef msg As Message, ByVal keyData As Keys) As Boolean
+        Dim lblBox As Label = TryCast(pnlCheckLayout.GetChildAtPoint(pnlCheckLayout.PointToClient(MousePosition)), Label)
+        If Not IsNothing(lblBox) And Array.IndexOf(New Keys() {Keys.Down, Keys.Left, Keys.Right, Keys.Up}, keyData) >= 0 Then
+            lblTest_KeyDown(lblBox, New KeyEventArgs(keyData))
+            Return True
+        End If
+        Return MyBase.ProcessCmdKey(msg, keyData)
+    End Function
 
     Private Sub mnuDefault_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuDefault.Click
         Dim mnuCurrent As MenuItem = DirectCast(sender, MenuItem)
@@ -273,6 +289,8 @@ Public Class CheckLayout
                 Case MsgBoxResult.Yes
                     'Save
                     cmdSave_Click(sender, New System.EventArgs)
+                    ' A failed save keeps the form open with its changes.
+                    e.Cancel = dirty
                 Case MsgBoxResult.Cancel
                     e.Cancel = True
                     Exit Sub

@@ -134,9 +134,8 @@ Public Module Main
             Dr.Item("Passwrd") = "DEFAULT_PASSWORD"
             Da.Update(Ds, "Control")
         Catch
-            ' From here on, a failed step leaves Initialize_Program and skips every later upgrade
-            ' block, so blocks must stay in version order.
-            Exit Sub
+            ' The step fails where it was made before; the later upgrade blocks still run, in
+            ' version order.
         End Try
 
         'Update to v1.75 and 1.74
@@ -155,7 +154,6 @@ Public Module Main
             Cmd.CommandText = "UPDATE Investors SET Withholding = 0, WithYTD = 0"
             Cmd.ExecuteNonQuery()
         Catch
-            Exit Sub
         End Try
 
         Try
@@ -223,7 +221,6 @@ Public Module Main
             Dr.Item("posAddressY") = dAddressY
             Da.Update(Ds, "Control")
         Catch
-            Exit Sub
         End Try
 
         Try
@@ -235,7 +232,6 @@ Public Module Main
             Cmd.CommandText = "ALTER TABLE Checks ALTER COLUMN Name varchar(85)"
             Cmd.ExecuteNonQuery()
         Catch
-            Exit Sub
         End Try
 
         Try
@@ -245,7 +241,6 @@ Public Module Main
             Cmd.CommandText = "ALTER TABLE Investors ADD COLUMN Payee varchar(85)"
             Cmd.ExecuteNonQuery()
         Catch
-            Exit Sub
         End Try
 
         Try
@@ -393,6 +388,7 @@ Public Module Main
             e.Graphics.DrawString("Check Memo", fn, Brushes.Black, posMemoX, sinc * ys + posMemoY)
             sinc = sinc + 18.45
         Next
+        fn.Dispose() : fn2.Dispose()
         e.HasMorePages = False
     End Sub
 
@@ -439,9 +435,10 @@ Public Module Main
                                 End With
                             End Try
                         Case "system.windows.forms.groupbox"
-                            ' Only one level of group box is bound, and child controls are bound
-                            ' even when their Tag is blank.
+                            ' Only one level of group box is bound, and child controls with a
+                            ' blank Tag are not bound either.
                             For Each ctlT As Control In ctl.Controls
+                                If Trim(ctlT.Tag) = "" Then Continue For
                                 sType = LCase(ctlT.GetType.ToString)
                                 Select Case sType
                                     Case "system.windows.forms.checkbox"
@@ -863,7 +860,7 @@ Public Module Main
         ' The row under the mouse is the client Y divided by the item height, offset by the first
         ' visible item. The result is -1 when the pointer row is past the items.
         li = lst.PointToClient(Control.MousePosition).Y \ lst.GetItemHeight(0)
-        If li >= 0 And li < lst.Items.Count Then
+        If li >= 0 And li + lst.TopIndex < lst.Items.Count Then
             an = li + lst.TopIndex
         End If
         GetLBIndex = an

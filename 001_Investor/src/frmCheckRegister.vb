@@ -43,9 +43,10 @@ Partial Public Class frmCheckRegister
         daP.Fill(dsP, "Partnerships")
 
         lstPartnerships.BeginUpdate()
-        lstPartnerships.DataSource = dsP.Tables("Partnerships")
+        ' The members come first, so the selection change that binding raises already has the ID.
         lstPartnerships.DisplayMember = "Name"
         lstPartnerships.ValueMember = "ID"
+        lstPartnerships.DataSource = dsP.Tables("Partnerships")
         lstPartnerships.SelectedIndex = 0
         lstPartnerships.EndUpdate()
 
@@ -79,6 +80,7 @@ Partial Public Class frmCheckRegister
             lstInvestors.ValueMember = "Key"
             lstInvestors.SelectedIndex = 0
         Catch ex As Exception
+            MsgBox("Error reading the investors: " & ex.Message)
         End Try
     End Sub
 
@@ -141,7 +143,8 @@ Partial Public Class frmCheckRegister
             End If
         End If
 
-        Command &= " ORDER BY CheckNumber"
+        ' Each partnership's checks come together, as PrintPage pages and totals them.
+        Command &= " ORDER BY ID, CheckNumber"
         daC = New OleDbDataAdapter(Command, CN.ConnectionString)
         daC.SelectCommand.Parameters.AddWithValue("FromDate", dtFrom.Value.Date)
         ' The end date is pushed to 23:59:59 so checks with a time later on the last day are still
@@ -213,6 +216,7 @@ Partial Public Class frmCheckRegister
         NumChecks = 0
         TotalWith = 0
         Preview.ShowDialog()
+        Preview.Dispose() : ps.Dispose()
     End Sub
 
     Public Sub PrintPage(ByVal sender As Object, ByVal ev As PrintPageEventArgs)      ' as specified in the AddHandler calls above
@@ -268,6 +272,7 @@ Partial Public Class frmCheckRegister
                 NumChecks = 0
                 TotalWith = 0
                 xID = CStr(dr("ID"))
+                lnht.Dispose()
                 Return
             End If
 
@@ -296,7 +301,9 @@ Partial Public Class frmCheckRegister
             ev.Graphics.DrawString(decFormat(CDec(dr("Amount")) - CDec(dr("Withholding")), 13, 2), lnht, Brushes.Black, 695, desLine * lineHeight)
             ' A memo is shown only on checks that were replaced or that replace another one.
             If CBool(dr("Replaced")) Or CInt(dr("Replacing")) <> 0 Then
-                ev.Graphics.DrawString(CStr(dr("CheckMemo")), New Font("Courier New", 7), Brushes.Black, 825, desLine * lineHeight)
+                Dim fntMemo As New Font("Courier New", 7)
+                ev.Graphics.DrawString(CStr(dr("CheckMemo")), fntMemo, Brushes.Black, 825, desLine * lineHeight)
+                fntMemo.Dispose()
             End If
             desLine += 1
 
@@ -331,6 +338,7 @@ Partial Public Class frmCheckRegister
                 ev.HasMorePages = False
             End If
         End While
+        lnht.Dispose()
     End Sub
 
     Sub header(ByVal ev As PrintPageEventArgs, ByVal dr As DataRow, ByVal y As Integer) ' and print the report header
@@ -353,6 +361,7 @@ Partial Public Class frmCheckRegister
         ev.Graphics.DrawString("CHECK#", fnt, Brushes.Black, 585, y + (fnt.Height * 4))
         ev.Graphics.DrawString("WITH", fnt, Brushes.Black, 665, y + (fnt.Height * 4))
         ev.Graphics.DrawString("NET", fnt, Brushes.Black, 770, y + (fnt.Height * 4))
+        fnt.Dispose()
         ln = 7
     End Sub
 

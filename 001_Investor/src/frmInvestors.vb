@@ -40,6 +40,10 @@ Partial Public Class frmInvestors
     Private Sub cmdTransfer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTransfer.Click, MenuTransfer.Click
         Dim f As New frmTransfer
         Dim drResult() As DataRow
+        If lstInvestors.SelectedIndex < 0 Then
+            MsgBox("You must select an investor to transfer.")
+            Exit Sub
+        End If
 
         drResult = dsInvestor.Tables("Investors").Select("key = " & _
             lstInvestors.SelectedValue)

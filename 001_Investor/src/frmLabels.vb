@@ -98,11 +98,12 @@ Public Class frmLabels
             da.SelectCommand.Parameters.AddWithValue("?", p)
         Next
         Dim ds As New DataSet("Investors")
-        ' With no partnership checked the WHERE has no condition and Fill throws. The empty Catch
-        ' then leaves the investor list empty.
+        ' With no partnership checked the WHERE has no condition and Fill throws, which leaves the
+        ' investor list empty; any other error is shown.
         Try
             da.Fill(ds, "Investors")                                        ' Retrieve records from query to fill the data set
-        Catch
+        Catch ex As Exception
+            If ic > 0 Then MsgBox("Error reading the investors: " & ex.Message)
         End Try
         lstInvestors.DataSource = ds.Tables("Investors")                    ' Format list box to display investors
         lstInvestors.DisplayMember = "DisplayName"                          '   displays display name .... (First Name lastname)
@@ -202,7 +203,11 @@ Public Class frmLabels
         For Each p As Object In prms
             da.SelectCommand.Parameters.AddWithValue("?", p)
         Next
-        da.Fill(dsL, "Labels")                                          ' Retrieve records from query to fill the data set
+        If da.Fill(dsL, "Labels") = 0 Then                              ' Retrieve records from query to fill the data set
+            MsgBox("There are no investors to print labels for.")
+            prdoc.Dispose()
+            Exit Sub
+        End If
 
         ' prdoc is new on every print, so the handlers do not pile up.
         AddHandler prdoc.PrintPage, AddressOf PrintPage
@@ -229,7 +234,7 @@ Public Class frmLabels
         ' This loop prints one page. Setting r to 11 ends it early once the records run out.
         Do While r <= 10
             ' rw carries over between PrintPage calls and is reset only in cmdPrint_Click.
-            ' Rows(rw) needs at least one selected record.
+            ' Rows(rw) needs at least one selected record, which cmdPrint_Click makes sure of.
             Dim dr As DataRow = dsL.Tables("Labels").Rows(rw)
             LabelPosition(r, c)         ' Calculates the X and Y on the page.
 
@@ -264,20 +269,20 @@ Public Class frmLabels
             End If
 
             ' Print the address.
-            If Trim(dr("Address1")) <> "" Then
+            If Trim(dr("Address1") & "") <> "" Then
                 cY += CInt(lh)
                 e.Graphics.DrawString(dr("Address1"), fnt, Brushes.Black, cX, cY)
             End If
-            If Trim(dr("Address2")) <> "" Then
+            If Trim(dr("Address2") & "") <> "" Then
                 cY += CInt(lh)
                 e.Graphics.DrawString(dr("Address2"), fnt, Brushes.Black, cX, cY)
             End If
-            If Trim(dr("Address3")) <> "" Then
+            If Trim(dr("Address3") & "") <> "" Then
                 cY += CInt(lh)
                 e.Graphics.DrawString(dr("Address3"), fnt, Brushes.Black, cX, cY)
             End If
             cY += CInt(lh)
-            e.Graphics.DrawString(Trim(dr("City")) & ", " & dr("State") & " " & dr("Zip") & "     " & dr("PartnershipID"), _
+            e.Graphics.DrawString(Trim(dr("City") & "") & ", " & dr("State") & " " & dr("Zip") & "     " & dr("PartnershipID"), _
                                    fnt, Brushes.Black, cX, cY)
 
             c = c + 1                                           ' Increment to next column.

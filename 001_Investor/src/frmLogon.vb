@@ -29,7 +29,9 @@ Public Class frmLogon
             adp.Dispose()
 
         Catch ex As Exception
-
+            MsgBox("Error reading the user name and password: " & ex.Message)
+            ds.Dispose()
+            adp.Dispose()
         End Try
     End Sub
 

@@ -233,6 +233,10 @@ Partial Public Class frmNavigate
     Private Sub cmdTransferi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTransferi.Click, MenuTransfer.Click
         Dim frmTran As New frmTransfer
         Dim r As Data.DataRow()
+        If Me.lstInvestors.SelectedIndex < 0 Then
+            MsgBox("You must select an investor to transfer.")
+            Exit Sub
+        End If
         r = Me.dsInvestor.Tables("Investors").Select("key = " & CStr(Me.lstInvestors.SelectedValue))
         frmTran.key = CInt(Me.lstInvestors.SelectedValue)
         frmTran.MdiParent = Me.ParentForm

@@ -30,9 +30,10 @@ Public Class frmPostChecks
         daP.Fill(dsP, "Partnerships")
 
         lstPartnerships.BeginUpdate()
-        lstPartnerships.DataSource = dsP.Tables("Partnerships")
+        ' The members come first, so the selection change that binding raises already has the ID.
         lstPartnerships.DisplayMember = "Name"
         lstPartnerships.ValueMember = "ID"
+        lstPartnerships.DataSource = dsP.Tables("Partnerships")
         ' Index 0 starts the form on <ALL>. Each selection change reloads the investor list
         ' through GetInvestors.
         lstPartnerships.SelectedIndex = 0
@@ -45,7 +46,7 @@ Public Class frmPostChecks
     End Sub
 
     Public Sub GetInvestors()
-        ' Any failure leaves the investor list as it was, with no message.
+        ' Any failure leaves the investor list as it was, and is shown.
         Try
             Dim strSQL As String = "SELECT Key, DisplayName FROM Investors " & _
                                     "WHERE PartnershipID = ? " & _
@@ -74,7 +75,7 @@ Public Class frmPostChecks
             lstInvestors.SelectedIndex = 0
 
         Catch ex As Exception
-
+            MsgBox("Error reading the investors: " & ex.Message)
         End Try
     End Sub
 

@@ -42,9 +42,10 @@ Public Class frmPreCheckRegister
         daP.Fill(ds, "Partnerships")
 
         lstPartnerships.BeginUpdate()
-        lstPartnerships.DataSource = ds.Tables("Partnerships")
+        ' The members come first, so the selection change that binding raises already has the ID.
         lstPartnerships.DisplayMember = "Name"
         lstPartnerships.ValueMember = "ID"
+        lstPartnerships.DataSource = ds.Tables("Partnerships")
         lstPartnerships.SelectedIndex = 0
         lstPartnerships.EndUpdate()
 
@@ -57,7 +58,7 @@ Public Class frmPreCheckRegister
 
     ''' <summary>
     ''' Rebuilds the investor list for the selected partnership, with "&lt;ALL&gt;" as Key 0 at the
-    ''' top. On any error the list is left as it was.
+    ''' top. On any error the list is left as it was, and the error is shown.
     ''' </summary>
     Sub GetInvestors()
         Try
@@ -78,6 +79,7 @@ Public Class frmPreCheckRegister
             lstInvestors.ValueMember = "Key"
             lstInvestors.SelectedIndex = 0
         Catch ex As Exception
+            MsgBox("Error reading the investors: " & ex.Message)
         End Try
     End Sub
 
@@ -144,7 +146,8 @@ Public Class frmPreCheckRegister
             sqlPreChecks = sqlPreChecks & " WHERE ID > '   '"
         End If
 
-        sqlPreChecks = sqlPreChecks & " ORDER BY CheckNumber"
+        ' Each partnership's checks come together, as PrintPage pages and totals them.
+        sqlPreChecks = sqlPreChecks & " ORDER BY ID, CheckNumber"
         daC = New OleDb.OleDbDataAdapter(sqlPreChecks, CN.ConnectionString)
         If prmValue IsNot Nothing Then
             daC.SelectCommand.Parameters.AddWithValue("@Value", prmValue)
@@ -198,6 +201,7 @@ Public Class frmPreCheckRegister
         TotalCheck = 0
         NumChecks = 0
         ppvw.ShowDialog()
+        ppvw.Dispose() : pdoc.Dispose()
     End Sub
 
     Sub PrintPage(ByVal sender As Object, ByVal ev As System.Drawing.Printing.PrintPageEventArgs)

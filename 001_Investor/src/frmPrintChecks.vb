@@ -92,14 +92,17 @@ Public Class frmPrintChecks
         Dim colChk As DataColumn, colI As DataColumn, colP As DataColumn
         Dim relChk As DataRelation, relI As DataRelation, cRows As Integer
         Dim pd As New PrintDialog With {.Document = prdoc}
-        pd.ShowDialog()
+        If pd.ShowDialog() <> DialogResult.OK Then Exit Sub
+        ' prdoc lives as long as the form, so a handler from an earlier print is removed first.
+        RemoveHandler prdoc.PrintPage, AddressOf PrintPage
         AddHandler prdoc.PrintPage, AddressOf PrintPage
         daC = New System.Data.OleDb.OleDbDataAdapter( _
         "SELECT * FROM PreChecks WHERE ID > '   ' ORDER BY CheckNumber", Main.CN.ConnectionString)
         daP = New System.Data.OleDb.OleDbDataAdapter("SELECT * FROM Partnerships", Main.CN.ConnectionString)
         daI = New System.Data.OleDb.OleDbDataAdapter("SELECT * FROM Investors", Main.CN.ConnectionString)
 
-        'open datatables
+        'open datatables, anew on each print, without the tables and relations of an earlier one
+        ds.Reset()
         Try
             daC.Fill(ds, "PreChecks")
             daP.Fill(ds, "Partnerships")
@@ -130,7 +133,7 @@ Public Class frmPrintChecks
 
         cRows = ds.Tables("PreChecks").Rows.Count
         ' The bar advances once per printed check and reaches Maximum on the last one.
-        ProgressBar1.Maximum = cRows : rw = 0
+        ProgressBar1.Value = 0 : ProgressBar1.Maximum = cRows : rw = 0
         prdoc.Print()
         ' A short first page ends the first job early. Remaining checks go out as a second job in
         ' portrait with zero offsets.
@@ -232,6 +235,7 @@ Public Class frmPrintChecks
         End While
         ' Pages after the first always hold three checks, including the second Print pass.
         Checks = 3
+        fntHead.Dispose() : fntSmall.Dispose() : fntMedium.Dispose()
     End Sub
 
 
