@@ -8,7 +8,7 @@ Public Class CheckTests
         "('OAK', '222', 1, 'Bob', 'Baker', 'Baker, Bob <222>-1 [OAK]', 'Bob Baker', '2 Main St', 'Town', 'TX', '75001', 0, 15, 150, 0, 1, 0, 0), " &
         "('OAK', '333', 1, 'Cal', 'Cole', 'Cole, Cal <333>-1 [OAK]', 'Cal Cole', '3 Main St', 'Town', 'TX', '75001', 0, 0, 50, 0, 0, 0, 0), " &
         "('ELM', '444', 1, 'Dee', 'Dunn', 'Dunn, Dee <444>-1 [ELM]', 'Dee Dunn', '4 Main St', 'Town', 'TX', '75001', 0, 5, 75, 0, 1, 0, 0)",
-        "UPDATE Investors SET Address2 = '', Address3 = '', Address4 = '', Address5 = '', mFirstName = '', mLastName = '', mAddress1 = '', mAddress2 = '', mAddress3 = '', mAddress4 = '', mAddress5 = '', mCity = '', mState = '', mZip = ''"}
+        "UPDATE Investors SET Address4 = '', Address5 = '', mFirstName = '', mLastName = '', mAddress1 = '', mAddress2 = '', mAddress3 = '', mAddress4 = '', mAddress5 = '', mCity = '', mState = '', mZip = ''"}
 
     ''' <summary>Start Check Process for Oak Street on the given date.</summary>
     Private Shared Sub StartChecks(ByVal mainForm As frmMain, ByVal day As Date)

@@ -173,24 +173,24 @@ Public Class frmPrintChecks
             If CBool(rowI.Item("MailToFlag")) Then
                 Investor(i) = Trim(CStr(rowI.Item("mLastName"))) & " " & Trim(CStr(rowI.Item("mFirstName")))
                 i = i + 1
-                If Trim(CStr(rowI.Item("mAddress1"))) <> "" Then Investor(i) = Trim(CStr(rowI.Item("mAddress1"))) : i = i + 1
-                If Trim(CStr(rowI.Item("mAddress2"))) <> "" Then Investor(i) = Trim(CStr(rowI.Item("mAddress2"))) : i = i + 1
-                If Trim(CStr(rowI.Item("mAddress3"))) <> "" Then Investor(i) = Trim(CStr(rowI.Item("mAddress3"))) : i = i + 1
-                If Trim(CStr(rowI.Item("mAddress4"))) <> "" Then Investor(i) = Trim(CStr(rowI.Item("mAddress4"))) : i = i + 1
-                If Trim(CStr(rowI.Item("mAddress5"))) <> "" Then Investor(i) = Trim(CStr(rowI.Item("mAddress5"))) : i = i + 1
+                If Trim(rowI.Item("mAddress1") & "") <> "" Then Investor(i) = Trim(CStr(rowI.Item("mAddress1"))) : i = i + 1
+                If Trim(rowI.Item("mAddress2") & "") <> "" Then Investor(i) = Trim(CStr(rowI.Item("mAddress2"))) : i = i + 1
+                If Trim(rowI.Item("mAddress3") & "") <> "" Then Investor(i) = Trim(CStr(rowI.Item("mAddress3"))) : i = i + 1
+                If Trim(rowI.Item("mAddress4") & "") <> "" Then Investor(i) = Trim(CStr(rowI.Item("mAddress4"))) : i = i + 1
+                If Trim(rowI.Item("mAddress5") & "") <> "" Then Investor(i) = Trim(CStr(rowI.Item("mAddress5"))) : i = i + 1
                 ' With a blank city, the state and zip stand alone on the last line. i is not
                 ' advanced past it.
-                If Trim(CStr(rowI.Item("mCity"))) <> "" Then Investor(i) = Trim(CStr(rowI.Item("mCity"))) & ", "
+                If Trim(rowI.Item("mCity") & "") <> "" Then Investor(i) = Trim(CStr(rowI.Item("mCity"))) & ", "
                 Investor(i) = Investor(i) & CStr(rowI.Item("mState")) & " " & CStr(rowI.Item("mZip"))
             Else
                 Investor(i) = Trim(CStr(rowI.Item("FirstName"))) & " " & Trim(CStr(rowI.Item("LastName")))
                 i = i + 1
-                If Trim(CStr(rowI.Item("Address1"))) <> "" Then Investor(i) = Trim(CStr(rowI.Item("Address1"))) : i = i + 1
-                If Trim(CStr(rowI.Item("Address2"))) <> "" Then Investor(i) = Trim(CStr(rowI.Item("Address2"))) : i = i + 1
-                If Trim(CStr(rowI.Item("Address3"))) <> "" Then Investor(i) = Trim(CStr(rowI.Item("Address3"))) : i = i + 1
-                If Trim(CStr(rowI.Item("Address4"))) <> "" Then Investor(i) = Trim(CStr(rowI.Item("Address4"))) : i = i + 1
-                If Trim(CStr(rowI.Item("Address5"))) <> "" Then Investor(i) = Trim(CStr(rowI.Item("Address5"))) : i = i + 1
-                If Trim(CStr(rowI.Item("City"))) <> "" Then Investor(i) = Trim(CStr(rowI.Item("City"))) & ", "
+                If Trim(rowI.Item("Address1") & "") <> "" Then Investor(i) = Trim(CStr(rowI.Item("Address1"))) : i = i + 1
+                If Trim(rowI.Item("Address2") & "") <> "" Then Investor(i) = Trim(CStr(rowI.Item("Address2"))) : i = i + 1
+                If Trim(rowI.Item("Address3") & "") <> "" Then Investor(i) = Trim(CStr(rowI.Item("Address3"))) : i = i + 1
+                If Trim(rowI.Item("Address4") & "") <> "" Then Investor(i) = Trim(CStr(rowI.Item("Address4"))) : i = i + 1
+                If Trim(rowI.Item("Address5") & "") <> "" Then Investor(i) = Trim(CStr(rowI.Item("Address5"))) : i = i + 1
+                If Trim(rowI.Item("City") & "") <> "" Then Investor(i) = Trim(CStr(rowI.Item("City"))) & ", "
                 Investor(i) = Investor(i) & CStr(rowI.Item("State")) & " " & CStr(rowI.Item("Zip"))
             End If
 
