@@ -44,7 +44,7 @@ Public Class MaintenanceTests
         ' The check number is refused after the check and its year-to-date are written.
         Sql("CREATE TRIGGER NoNumber BEFORE UPDATE ON Control BEGIN SELECT RAISE(ABORT, 'refused'); END")
         AnswerMessage()
-        Dim list As frmListChecks = AddCheck(mainForm)
+        AddCheck(mainForm)
         Assert.Single(Messages)
         Assert.Equal(0L, Sql("SELECT count(*) FROM Checks"))
         Assert.Equal(0D, Sql("SELECT DistYTD FROM Investors"))
