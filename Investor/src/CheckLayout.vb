@@ -207,7 +207,7 @@ Public Class CheckLayout
     Protected Overrides Function ProcessCmdKey(ByRef msg As Message, ByVal keyData As Keys) As Boolean
         Dim lblBox As Label = TryCast(pnlCheckLayout.GetChildAtPoint(pnlCheckLayout.PointToClient(MousePosition)), Label)
         If Not IsNothing(lblBox) And Array.IndexOf(New Keys() {Keys.Down, Keys.Left, Keys.Right, Keys.Up}, keyData) >= 0 Then
-            lblTest_KeyDown(lblBox, New KeyEventArgs(keyData))
+            lbl_KeyDown(lblBox, New KeyEventArgs(keyData))
             Return True
         End If
         Return MyBase.ProcessCmdKey(msg, keyData)
@@ -257,7 +257,7 @@ Public Class CheckLayout
         pd.Print()
     End Sub
 
-	Private Sub lblTest_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles lblFor.KeyDown, lblMemo.KeyDown, lblAmount.KeyDown, lblAddress.KeyDown, lblAlpha.KeyDown, lblPayee.KeyDown, lblDate.KeyDown
+	Private Sub lbl_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles lblFor.KeyDown, lblMemo.KeyDown, lblAmount.KeyDown, lblAddress.KeyDown, lblAlpha.KeyDown, lblPayee.KeyDown, lblDate.KeyDown
 		Dim lblBox As Label = DirectCast(sender, Label)
 		' Exact KeyData match, so arrows with Shift or Ctrl held do nothing. Each press moves the
 		' label by one pixel.

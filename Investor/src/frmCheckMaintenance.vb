@@ -329,7 +329,7 @@ DONE:
         da.Dispose()
     End Sub
 
-    Private Sub edit_TextChanged(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles editAmount.Validating, editWith.Validating
+    Private Sub edit_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles editAmount.Validating, editWith.Validating
         ' Val reads non-numeric text as 0, so "abc" in Amount makes Net equal minus the
         ' withholding.
         txtNet.Text = decFormat(Val(editAmount.Text) - Val(editWith.Text), 13, 2)

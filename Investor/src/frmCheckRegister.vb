@@ -221,15 +221,15 @@ Partial Public Class frmCheckRegister
 
     Public Sub PrintPage(ByVal sender As Object, ByVal ev As PrintPageEventArgs)      ' as specified in the AddHandler calls above
         Dim dr, drI As DataRow
-        Dim lnht As Font = New Font("Courier New", 9)
-        Dim BLName, BLSecNo As String
-        Dim lineHeight As Single = lnht.GetHeight(ev.Graphics)
+        Dim fnt As Font = New Font("Courier New", 9)
+        Dim firstName, tin As String
+        Dim lineHeight As Single = fnt.GetHeight(ev.Graphics)
         ' PaperSize.Height stays the portrait height even in landscape. For example, if it is 1100
         ' and a line is 15 units high, lines = CInt(1100 / 15 - 6) = 67, and the loop below stops
         ' at desLine 51.
         Dim lines As Integer = CInt(ev.PageSettings.PaperSize.Height / lineHeight - 6)
         Dim desLine As Integer
-        Dim bName As String
+        Dim lastName As String
 
         desLine = 8
 
@@ -245,7 +245,7 @@ Partial Public Class frmCheckRegister
 
         '   Draw report heading
 
-        header(ev, dr, lnht.GetHeight(ev.Graphics) * 2)
+        header(ev, dr, fnt.GetHeight(ev.Graphics) * 2)
         ' This stays True unless the last check row is reached, so each early Return asks for
         ' another page.
         ev.HasMorePages = True
@@ -257,48 +257,48 @@ Partial Public Class frmCheckRegister
             ' keeps the next page's ID check consistent.
             If CStr(dr("ID")) <> xID Then
                 desLine += 1
-                ev.Graphics.DrawString("TOTALS=>", lnht, Brushes.Black, 500, desLine * lineHeight)
-                ev.Graphics.DrawString(lpad(CStr(NumChecks), 10), lnht, Brushes.Black, 550, desLine * lineHeight)
-                ev.Graphics.DrawString(decFormat(TotalWith, 8, 2), lnht, Brushes.Black, 640, desLine * lineHeight)
-                ev.Graphics.DrawString(decFormat(TotalCheck, 13, 2), lnht, Brushes.Black, 695, desLine * lineHeight)
+                ev.Graphics.DrawString("TOTALS=>", fnt, Brushes.Black, 500, desLine * lineHeight)
+                ev.Graphics.DrawString(lpad(CStr(NumChecks), 10), fnt, Brushes.Black, 550, desLine * lineHeight)
+                ev.Graphics.DrawString(decFormat(TotalWith, 8, 2), fnt, Brushes.Black, 640, desLine * lineHeight)
+                ev.Graphics.DrawString(decFormat(TotalCheck, 13, 2), fnt, Brushes.Black, 695, desLine * lineHeight)
                 ' Gross adds back the withholding. For example, a net of 760.00 plus withholding
                 ' of 240.00 prints a distribution of 1000.00.
                 TotalGross = TotalCheck + TotalWith
                 desLine += 1
-                ev.Graphics.DrawString("Total Distribution=>", lnht, Brushes.Black, 550, desLine * lineHeight)
-                ev.Graphics.DrawString(decFormat(TotalGross, 13, 2), lnht, Brushes.Black, 695, desLine * lineHeight)
+                ev.Graphics.DrawString("Total Distribution=>", fnt, Brushes.Black, 550, desLine * lineHeight)
+                ev.Graphics.DrawString(decFormat(TotalGross, 13, 2), fnt, Brushes.Black, 695, desLine * lineHeight)
                 desLine += 1
                 TotalCheck = 0
                 NumChecks = 0
                 TotalWith = 0
                 xID = CStr(dr("ID"))
-                lnht.Dispose()
+                fnt.Dispose()
                 Return
             End If
 
             Try
                 drI = dr.GetParentRow("CheckInvestor")
-                BLName = Trim(CStr(drI("FirstName")))
-                bName = Trim(CStr(drI("LastName")))
-                BLSecNo = CStr(drI("TIN"))
+                firstName = Trim(CStr(drI("FirstName")))
+                lastName = Trim(CStr(drI("LastName")))
+                tin = CStr(drI("TIN"))
             Catch ex As Exception
                 ' A check whose Key has no investor row is still listed, shown as "<KEY: n - NOT
                 ' FOUND>" with a blank tax number.
-                BLName = "<KEY: " & CStr(dr("Key"))
-                bName = " - NOT FOUND>"
-                BLSecNo = ""
+                firstName = "<KEY: " & CStr(dr("Key"))
+                lastName = " - NOT FOUND>"
+                tin = ""
             End Try
 
-            ev.Graphics.DrawString(Trim(BLName & " " & bName), lnht, Brushes.Black, 10, desLine * lineHeight)
-            ev.Graphics.DrawString(BLSecNo, lnht, Brushes.Black, 400, desLine * lineHeight)
+            ev.Graphics.DrawString(Trim(firstName & " " & lastName), fnt, Brushes.Black, 10, desLine * lineHeight)
+            ev.Graphics.DrawString(tin, fnt, Brushes.Black, 400, desLine * lineHeight)
 
-            ev.Graphics.DrawString(CStr(CDate(dr("CheckDate")).Date), lnht, Brushes.Black, 500, desLine * lineHeight)  ' Payment Date
-            ev.Graphics.DrawString(lpad(Format(dr("CheckNumber"), "#########0"), 10), lnht, Brushes.Black, 560, desLine * lineHeight) ' CheckNo
+            ev.Graphics.DrawString(CStr(CDate(dr("CheckDate")).Date), fnt, Brushes.Black, 500, desLine * lineHeight)  ' Payment Date
+            ev.Graphics.DrawString(lpad(Format(dr("CheckNumber"), "#########0"), 10), fnt, Brushes.Black, 560, desLine * lineHeight) ' CheckNo
             If CDec(dr("Withholding")) <> 0 Then
-                ev.Graphics.DrawString(decFormat(CDec(dr("Withholding")), 8, 2), lnht, Brushes.Black, 640, desLine * lineHeight)
+                ev.Graphics.DrawString(decFormat(CDec(dr("Withholding")), 8, 2), fnt, Brushes.Black, 640, desLine * lineHeight)
             End If
 
-            ev.Graphics.DrawString(decFormat(CDec(dr("Amount")) - CDec(dr("Withholding")), 13, 2), lnht, Brushes.Black, 695, desLine * lineHeight)
+            ev.Graphics.DrawString(decFormat(CDec(dr("Amount")) - CDec(dr("Withholding")), 13, 2), fnt, Brushes.Black, 695, desLine * lineHeight)
             ' A memo is shown only on checks that were replaced or that replace another one.
             If CBool(dr("Replaced")) Or CInt(dr("Replacing")) <> 0 Then
                 Dim fntMemo As New Font("Courier New", 7)
@@ -321,14 +321,14 @@ Partial Public Class frmCheckRegister
             ' ends the loop.
             If rw > dsC.Tables("Checks").Rows.Count - 1 Then
                 desLine += 1
-                ev.Graphics.DrawString("TOTALS=>", lnht, Brushes.Black, 500, desLine * lineHeight)
-                ev.Graphics.DrawString(lpad(CStr(NumChecks), 10), lnht, Brushes.Black, 550, desLine * lineHeight)
-                ev.Graphics.DrawString(decFormat(TotalWith, 8, 2), lnht, Brushes.Black, 640, desLine * lineHeight)
-                ev.Graphics.DrawString(decFormat(TotalCheck, 13, 2), lnht, Brushes.Black, 695, desLine * lineHeight)
+                ev.Graphics.DrawString("TOTALS=>", fnt, Brushes.Black, 500, desLine * lineHeight)
+                ev.Graphics.DrawString(lpad(CStr(NumChecks), 10), fnt, Brushes.Black, 550, desLine * lineHeight)
+                ev.Graphics.DrawString(decFormat(TotalWith, 8, 2), fnt, Brushes.Black, 640, desLine * lineHeight)
+                ev.Graphics.DrawString(decFormat(TotalCheck, 13, 2), fnt, Brushes.Black, 695, desLine * lineHeight)
                 TotalGross = TotalCheck + TotalWith
                 desLine += 1
-                ev.Graphics.DrawString("Total Distribution=>", lnht, Brushes.Black, 550, desLine * lineHeight)
-                ev.Graphics.DrawString(decFormat(TotalGross, 13, 2), lnht, Brushes.Black, 695, desLine * lineHeight)
+                ev.Graphics.DrawString("Total Distribution=>", fnt, Brushes.Black, 550, desLine * lineHeight)
+                ev.Graphics.DrawString(decFormat(TotalGross, 13, 2), fnt, Brushes.Black, 695, desLine * lineHeight)
                 desLine = lines
                 rw = 0
                 pg = 0
@@ -338,7 +338,7 @@ Partial Public Class frmCheckRegister
                 ev.HasMorePages = False
             End If
         End While
-        lnht.Dispose()
+        fnt.Dispose()
     End Sub
 
     Sub header(ByVal ev As PrintPageEventArgs, ByVal dr As DataRow, ByVal y As Integer) ' and print the report header

@@ -41,7 +41,7 @@ Partial Public Class frmNavigate
     ''' investor selection made before it. Each Try swallows the out-of-range error raised when a
     ''' saved index no longer fits a list that has shrunk.
     ''' </summary>
-    Private Sub Program_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
+    Private Sub frmNavigate_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
         Try
             Me.lstPartnerships.SelectedIndex = Me.curPartner
         Catch exp As Exception

@@ -97,13 +97,13 @@ Public Class frmPostChecks
                                 ByVal e As System.EventArgs) Handles cmdPost.Click
 
 
-        Dim intPartnershipID As String = lstPartnerships.SelectedValue
+        Dim strPartnershipID As String = lstPartnerships.SelectedValue
         Dim intInvestor As Integer = lstInvestors.SelectedValue
         ' .Date drops the time of day so the range covers whole days.
         Dim datFrom As Date = dtFrom.Value.Date
         Dim datTo As Date = dtTo.Value.Date
 
-        PostChecks(intPartnershipID, intInvestor, datFrom, datTo, lstPosted)
+        PostChecks(strPartnershipID, intInvestor, datFrom, datTo, lstPosted)
 
     End Sub
 End Class

@@ -181,23 +181,23 @@ Partial Class frmTransfer
         Dim lname As String
         Dim indx As Integer
         Dim pct As Decimal
-        Dim ECHpct As Decimal
+        Dim pctLeft As Decimal
         Dim dist As Decimal
-        Dim ECHdist As Decimal
-        Dim Cptr As Integer
+        Dim distLeft As Decimal
+        Dim selectedRows As Integer
         Dim tot1 As Decimal
         Dim tot2 As Decimal
-        Cptr = 0
+        selectedRows = 0
         tot1 = 0
         tot2 = 0
-        ECHpct = tPCT
-        ECHdist = tDIST
+        pctLeft = tPCT
+        distLeft = tDIST
 
         For Each c In grpInvestors.Controls
             If Mid(c.Name, 1, 3) = "lst" Then
                 li = c
                 If li.SelectedIndex > 0 Then
-                    Cptr = Cptr + 1
+                    selectedRows = selectedRows + 1
                 End If
             ElseIf Mid(c.Name, 1, 2) <> "dt" Then
                 ' This clears the text of every control except the combos and date pickers, so
@@ -205,10 +205,10 @@ Partial Class frmTransfer
                 c.Text = ""
             End If
         Next
-        If Cptr = 0 Then Exit Sub
+        If selectedRows = 0 Then Exit Sub
 
-        pct = tPCT / Cptr
-        dist = tDIST / Cptr
+        pct = tPCT / selectedRows
+        dist = tDIST / selectedRows
         For Each c In grpInvestors.Controls
             If Mid(c.Name, 1, 3) = "lst" Then
                 li = c
@@ -222,22 +222,22 @@ Partial Class frmTransfer
                             Select Case lname
                                 Case "P"
                                     ct.Text = Format(Decimal.Round(pct, 5), "#0.00000")
-                                    ECHpct = ECHpct - pct
+                                    pctLeft = pctLeft - pct
                                     tot1 = tot1 + Decimal.Round(pct, 5)
                                     ' Once what is left rounds below one share, this is the last
                                     ' row. It gets its share plus whatever the rounded rows fell
                                     ' short of the total.
-                                    If Decimal.Round(ECHpct, 5) < Decimal.Round(pct, 5) Then
+                                    If Decimal.Round(pctLeft, 5) < Decimal.Round(pct, 5) Then
                                         ct.Text = Format(pct + (tPCT - tot1), "#0.00000")
-                                        ECHpct = 0
+                                        pctLeft = 0
                                     End If
                                 Case "D"
                                     ct.Text = Format(Decimal.Round(dist, 2), "#####0.00")
-                                    ECHdist = ECHdist - dist
+                                    distLeft = distLeft - dist
                                     tot2 = tot2 + Decimal.Round(dist, 2)
-                                    If Decimal.Round(ECHdist, 2) < Decimal.Round(dist, 2) Then
+                                    If Decimal.Round(distLeft, 2) < Decimal.Round(dist, 2) Then
                                         ct.Text = Format(dist + (tDIST - tot2), "#####0.00")
-                                        ECHdist = 0
+                                        distLeft = 0
                                     End If
                             End Select
                         End If
@@ -246,7 +246,7 @@ Partial Class frmTransfer
             End If
             ' Both remainders are set to zero only in the last-row branch, so this stops after the
             ' final selected row.
-            If ECHpct = 0 And ECHdist = 0 Then Exit Sub
+            If pctLeft = 0 And distLeft = 0 Then Exit Sub
         Next
 
     End Sub
@@ -269,7 +269,7 @@ Partial Class frmTransfer
         Dim c As Control
         Dim cmbInv As ComboBox
         Dim Indx As Integer
-        Dim lame As Boolean = False
+        Dim originalIsRecipient As Boolean = False
         Indx = 0
         ' This compares against the totals from the last CalcTotals run and does not recompute
         ' them. The boxes must add up to exactly the original amounts.
@@ -304,7 +304,7 @@ Partial Class frmTransfer
                                 ' are replaced rather than added. Their DateIn is left alone, and
                                 ' the close-out below is skipped.
                                 If invkeys(cmbInv.SelectedIndex) = drInv.Item("Key") Then
-                                    lame = True
+                                    originalIsRecipient = True
                                     dr.Item("RegularDist") = CType(myCont.Text, Decimal)
                                 Else
                                     ' Other recipients keep what they already held and gain the
@@ -339,7 +339,7 @@ Partial Class frmTransfer
             End If
         Next
         ' Runs only after every recipient row has been written.
-        If lame = False Then
+        If originalIsRecipient = False Then
             drInv.Item("RegularDist") = 0
             drInv.Item("PartnerPercent") = 0
             drInv.Item("DateOut") = dtOut.Value
