@@ -474,9 +474,9 @@ Public Module Main
             ElseIf c = "system.datetime" Then 'Current Date
                 dr.Item(i) = Now
             ElseIf c = "system.string" Then 'blank field
-                dr.Item(i) = CStr("")
+                dr.Item(i) = ""
             Else 'zero field
-                dr.Item(i) = CStr("0")
+                dr.Item(i) = "0"
             End If
         Next
     End Sub

@@ -48,7 +48,7 @@ Public Class frmInvestorListing
 
         Dim rpt As New Report
         rpt.Title = "INVESTOR LISTING"
-        rpt.SubTitle = CStr(lstPartnerships.Text)
+        rpt.SubTitle = lstPartnerships.Text
         For Each drP As Investors.PartnershipsRow In dsP.Partnerships
             Dim rows() As DataRow = dsI.Tables("Investors").Select("PartnershipID = '" & Replace(drP.ID, "'", "''") & "'")
             If rows.Length > 0 Then

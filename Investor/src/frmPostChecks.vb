@@ -12,7 +12,6 @@ Public Class frmPostChecks
     Private daC As OleDb.OleDbDataAdapter
     Private dsC As DataSet
 
-    Private myHeight As Integer = Me.Height
 
     Private Sub frmPostChecks_Load(ByVal sender As System.Object, _
                                     ByVal e As System.EventArgs) Handles MyBase.Load

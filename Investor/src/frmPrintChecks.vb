@@ -39,7 +39,7 @@ Public Class frmPrintChecks
         GetCheckPos()
 
         ' This overrides the designer default of 1, so a full first page is assumed.
-        numChecks.Value = CDec(3)
+        numChecks.Value = 3
         ' This fill only reads the starting check number. The data is cleared and filled again in
         ' PrintChecks.
         If daC.Fill(ds, "PreChecks") <= 0 Then
