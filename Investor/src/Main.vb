@@ -506,14 +506,14 @@ Public Module Main
         Dim YCm As OleDb.OleDbCommandBuilder
 
         YDa = New OleDb.OleDbDataAdapter("SELECT * from Investors WHERE Key = " & id, CN.ConnectionString)
-        If Not IsNothing(tran) Then YDa.SelectCommand.Connection = CN : YDa.SelectCommand.Transaction = tran
+        Enlist(tran, YDa.SelectCommand)
         YDs = New DataSet("Investors")
         YDa.Fill(YDs, "Investors")
         YCm = New OleDb.OleDbCommandBuilder(YDa)
         YCm.QuotePrefix = "["
         YCm.QuoteSuffix = "]"
         YDa.UpdateCommand = YCm.GetUpdateCommand
-        If Not IsNothing(tran) Then YDa.UpdateCommand.Connection = CN : YDa.UpdateCommand.Transaction = tran
+        Enlist(tran, YDa.UpdateCommand)
         If YDs.Tables("Investors").Rows.Count > 0 Then
             'Removes the commision the check
             With YDs.Tables("Investors").Rows(0)
@@ -527,6 +527,17 @@ Public Module Main
         End If
 
 
+    End Sub
+
+    ''' <summary>
+    ''' Has the given commands run on CN within tran. Without a transaction nothing changes, and a
+    ''' command that is Nothing is passed over.
+    ''' </summary>
+    Sub Enlist(ByVal tran As OleDb.OleDbTransaction, ByVal ParamArray cmds() As OleDb.OleDbCommand)
+        If IsNothing(tran) Then Exit Sub
+        For Each cmd As OleDb.OleDbCommand In cmds
+            If Not IsNothing(cmd) Then cmd.Connection = CN : cmd.Transaction = tran
+        Next
     End Sub
 
     Sub PostChecks(ByVal id As String, ByVal key As Integer, ByVal sdate As Date, ByVal edate As Date, ByVal lst As ListBox)
@@ -599,9 +610,7 @@ Public Module Main
         'are written on CN within it, so they stand or fall together
         Dim tran As OleDb.OleDbTransaction
         tran = CN.BeginTransaction()
-        For Each cmd As OleDb.OleDbCommand In New OleDb.OleDbCommand() {CRDA.InsertCommand, IRDA.UpdateCommand, PRDA.DeleteCommand}
-            cmd.Connection = CN : cmd.Transaction = tran
-        Next
+        Enlist(tran, CRDA.InsertCommand, IRDA.UpdateCommand, PRDA.DeleteCommand)
 
         If Not IsNothing(lst) Then lst.Items.Clear()
         For Each PRRow In ds.Tables("PreChecks").Rows

@@ -184,9 +184,7 @@ Public Class frmCheckMaintenance
         Try
             For Each da As OleDbDataAdapter In New OleDbDataAdapter() {daC, daCtl, daO}
                 da.AcceptChangesDuringUpdate = False
-                For Each cmd As OleDbCommand In New OleDbCommand() {da.InsertCommand, da.UpdateCommand}
-                    If Not IsNothing(cmd) Then cmd.Connection = CN : cmd.Transaction = tran
-                Next
+                Enlist(tran, da.InsertCommand, da.UpdateCommand)
             Next
             ' The list selections are not bound, so they are copied into the row here, with the payee
             ' that choosing an investor puts in the Name box.
