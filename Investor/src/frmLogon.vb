@@ -25,11 +25,9 @@ Public Class frmLogon
                 MsgBox("Invalid UserName or Password.")
             End If
 
-            ds.Dispose()
-            adp.Dispose()
-
         Catch ex As Exception
             MsgBox("Error reading the user name and password: " & ex.Message)
+        Finally
             ds.Dispose()
             adp.Dispose()
         End Try
