@@ -74,7 +74,7 @@ public class ReportTests
 	}
 
 	[Fact]
-	public void TextWithNoWidthGivenIsDrawnInTheWidthItMeasures()
+	public void TextWithNoWidthGivenIsDrawnDespiteItsRightMargin()
 	{
 		using (var bitmap = new System.Drawing.Bitmap(400, 100))
 		using (var g = System.Drawing.Graphics.FromImage(bitmap))

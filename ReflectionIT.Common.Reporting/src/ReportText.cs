@@ -73,10 +73,11 @@ namespace ReflectionIT.Common.Reporting
 			
 			Print(ev, x, y, font);
 
-			// rectangle waarin tekst wordt geplaats, rectangle+margin.left/right is gelijk aan Width
+			// rectangle waarin tekst wordt geplaats, rectangle+margin.left/right is gelijk aan Width;
+			// with no width given it is zero wide, which DrawString takes as no limit.
 			RectangleF r = new RectangleF(this.Left + x + this.Margin.Left, 
 				y + this.Margin.Top, 
-				this.Width - this.Margin.Right, 
+				tWidth == 0 ? 0 : tWidth - this.Margin.Right, 
 				this.Heigth - this.Margin.Bottom);
 
 			// geen printing buiten marge
